@@ -1,0 +1,56 @@
+Partial Class Notepad
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Ribbon_Options As mRibbon.RibbonControl
+    Friend WithEvents TabPage1 As mRibbon.RibbonTab
+    Friend WithEvents TabPage2 As mRibbon.RibbonTab
+    Friend WithEvents RibbonGroup7 As mRibbon.RibbonGroup
+    Friend WithEvents btn_remplace As mRibbon.RibbonButton
+    Friend WithEvents btn_recherche As mRibbon.RibbonButton
+    Friend WithEvents RibbonGroup8 As mRibbon.RibbonGroup
+    Friend WithEvents Couper As mRibbon.RibbonItem
+    Friend WithEvents Copier As mRibbon.RibbonItem
+    Friend WithEvents Coller As mRibbon.RibbonButton
+    Friend WithEvents RibbonGroup3 As mRibbon.RibbonGroup
+    Friend WithEvents Ribbon_Tab As mRibbon.RibbonControl
+    Friend WithEvents nbonglets As mRibbon.RibbonTab
+    Friend WithEvents TabPage3 As mRibbon.RibbonTab
+    Friend WithEvents RibbonGroup2 As mRibbon.RibbonGroup
+    Friend WithEvents btn_gris As mRibbon.RibbonItem
+    Friend WithEvents btn_bleu As mRibbon.RibbonItem
+    Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents FontDialog1 As System.Windows.Forms.FontDialog
+    Friend WithEvents PageSetupDialog1 As System.Windows.Forms.PageSetupDialog
+    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
+    Friend WithEvents PrintPreviewDialog1 As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents RibbonGroup4 As mRibbon.RibbonGroup
+    Friend WithEvents btn_imprimer As mRibbon.RibbonButton
+    Friend WithEvents btn_aperçu As mRibbon.RibbonButton
+    Friend WithEvents btn_miseenpage As mRibbon.RibbonButton
+    Friend WithEvents btn_aligndroite As mRibbon.RibbonItem
+    Friend WithEvents btn_centre As mRibbon.RibbonItem
+    Friend WithEvents btn_aligngauche As mRibbon.RibbonItem
+    Friend WithEvents RibbonGroup5 As mRibbon.RibbonGroup
+    Friend WithEvents btn_puces As mRibbon.RibbonItem
+    Friend WithEvents btn_suppronglet As mRibbon.RibbonButton
+    Friend WithEvents RibbonGroup1 As mRibbon.RibbonGroup
+    Friend WithEvents btn_ouvrir As mRibbon.RibbonButton
+    Friend WithEvents btn_enregistrer As mRibbon.RibbonButton
+    Friend WithEvents btn_effacer As mRibbon.RibbonButton
+    Friend WithEvents btn_nouveau As mRibbon.RibbonButton
+    Friend WithEvents Suivant As mRibbon.RibbonItem
+    Friend WithEvents Annuler As mRibbon.RibbonItem
+    Friend WithEvents btn_default As mRibbon.RibbonItem
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents Nshortcut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Oshortcut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Sshortcut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Fshortcut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Hshortcut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Pshortcut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+End Class
