@@ -136,7 +136,7 @@ Partial Public Class Notepad
                         ElseIf frm_dialog.DialogResult = Windows.Forms.DialogResult.OK Then
 
                             Try
-                                SaveFileDialog1.Filter = rm.GetString("strSaveFile")
+                                SaveFileDialog1.Filter = rm.GetString("strSaveFilter")
 
                                 SaveFileDialog1.DefaultExt = "txt"
                                 SaveFileDialog1.FileName = Ribbon_Tab.SelectedTab.Text
@@ -236,6 +236,7 @@ Partial Public Class Notepad
     Private Sub Notepad_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'tab
         Timer2.Start()
+        Timer1.Start()
         newtab()
         For Each ctrl In Ribbon_Tab.SelectedTab.Controls
             If TypeOf ctrl Is RichTextBoxPrintCtrl Then
@@ -271,20 +272,21 @@ Partial Public Class Notepad
 
         Dim getreg As String = Registry.GetValue("HKEY_CURRENT_USER\Software\Notepad .NET", "Skin", "")
 
-        ' 0 selects Black and 1 selects Silver; any other value resets the colour to the system
-        ' control colour and uses Blue.
+        ' The values are those the skin buttons save: 0 selects Blue (btn_bleu) and 1 selects Gray
+        ' (btn_gris); any other value, such as 2 (btn_default), resets the colour to the system
+        ' control colour and uses Default.
         Select Case getreg
             Case 0
-                mRibbon.RibbonControl.ColorScheme = mRibbon.ColorScheme.Black
+                mRibbon.RibbonControl.ColorScheme = mRibbon.ColorScheme.Blue
                 Ribbon_Options.Invalidate()
                 Ribbon_Tab.Invalidate()
             Case 1
-                mRibbon.RibbonControl.ColorScheme = mRibbon.ColorScheme.Silver
+                mRibbon.RibbonControl.ColorScheme = mRibbon.ColorScheme.Gray
                 Ribbon_Options.Invalidate()
                 Ribbon_Tab.Invalidate()
             Case Else
                 mRibbon.RibbonControl.Color = SystemColors.Control
-                mRibbon.RibbonControl.ColorScheme = mRibbon.ColorScheme.Blue
+                mRibbon.RibbonControl.ColorScheme = mRibbon.ColorScheme.Default
                 Ribbon_Options.Invalidate()
                 Ribbon_Tab.Invalidate()
         End Select
@@ -319,9 +321,9 @@ Partial Public Class Notepad
     Private Sub tabremoved_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Ribbon_Tab.ControlRemoved
         Dim rm As New Resources.ResourceManager("Notepad.NotepadStrings", GetType(Notepad).Assembly)
 
-        ' This subtracts two where the added handler subtracts one; when tp is 0 or less the label
-        ' keeps its old text.
-        Dim tp As Integer = Ribbon_Tab.TabCount - 2
+        ' The removed page is already out of TabCount here, so, as in the added handler, the
+        ' document tabs are all pages but nbonglets; when tp is 0 the label keeps its old text.
+        Dim tp As Integer = Ribbon_Tab.TabCount - 1
         If tp = 1 Then
             nbonglets.Text = tp & Space(1) & rm.GetString("strTabOpened")
         ElseIf tp > 1 Then

@@ -43,7 +43,7 @@ Partial Public Class Notepad
                 winAbout.Show()
                 winAbout.BringToFront()
             Else
-                MsgBox(rm.GetString("strFalseFont"))
+                MsgBox(rm.GetString("strNoVista"))
             End If
         End If
     End Sub
@@ -213,7 +213,7 @@ Partial Public Class Notepad
         Next
     End Sub
 
-    Private Sub btn_gras_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn_gras_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_gras.Click
         Dim font As System.Drawing.Font
         Dim normal As System.Drawing.FontStyle
 
@@ -241,7 +241,7 @@ Partial Public Class Notepad
 
     End Sub
 
-    Private Sub btn_italique_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn_italique_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_italique.Click
         Dim font As System.Drawing.Font
         Dim normal As FontStyle
 
@@ -266,7 +266,7 @@ Partial Public Class Notepad
         Next
     End Sub
 
-    Private Sub btn_souligné_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn_souligné_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_souligné.Click
         Dim font As System.Drawing.Font
         Dim normal As FontStyle
 
@@ -290,7 +290,7 @@ Partial Public Class Notepad
 
     End Sub
 
-    Private Sub btn_barré_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn_barré_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_barré.Click
         Dim font As System.Drawing.Font
         Dim normal As System.Drawing.FontStyle
 

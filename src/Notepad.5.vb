@@ -6,7 +6,7 @@ Partial Public Class Notepad
 
 #Region " Toolbar "
 
-    Private Sub ComboBox1_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox1_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedValueChanged
         For Each Elem In Me.Ribbon_Tab.SelectedTab.Controls
             If TypeOf (Elem) Is RichTextBoxPrintCtrl Then
                 ' Elem is an Object here, so SelectionFont and the other members below are bound
@@ -17,7 +17,7 @@ Partial Public Class Notepad
         Next
     End Sub
 
-    Private Sub ComboBox2_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox2_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedValueChanged
         For Each Elem In Me.Ribbon_Tab.SelectedTab.Controls
             If TypeOf (Elem) Is RichTextBoxPrintCtrl Then
                 ' Single.Parse reads the item text with the current culture, so a text that does
@@ -240,11 +240,11 @@ Partial Public Class Notepad
 
 #Region "Menu"
 
-    Private Sub Item_New_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Item_New_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_New.Click
         newtab()
     End Sub
 
-    Private Sub Item_Duplicate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Item_Duplicate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_Duplicate.Click
         ' The text goes through the clipboard, so whatever the user had copied is replaced.
         For Each Elem In Me.Ribbon_Tab.SelectedTab.Controls
             If TypeOf (Elem) Is RichTextBoxPrintCtrl Then
@@ -263,17 +263,17 @@ Partial Public Class Notepad
         Next
     End Sub
 
-    Private Sub Item_Close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Item_Close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_Close.Click
         CloseTab()
     End Sub
 
-    Private Sub Item_CloseAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Item_CloseAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_CloseAll.Click
         For Each Tab As TabPage In Me.Ribbon_Tab.TabPages
             CloseTab()
         Next
     End Sub
 
-    Private Sub Item_Cut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Item_Cut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_Cut.Click
         For Each Elem In Me.Ribbon_Tab.SelectedTab.Controls
             If TypeOf (Elem) Is RichTextBoxPrintCtrl Then
                 Elem.Cut()
@@ -281,7 +281,7 @@ Partial Public Class Notepad
         Next
     End Sub
 
-    Private Sub Item_Copy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Item_Copy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_Copy.Click
         For Each Elem In Me.Ribbon_Tab.SelectedTab.Controls
             If TypeOf (Elem) Is RichTextBoxPrintCtrl Then
                 Elem.Copy()
@@ -289,7 +289,7 @@ Partial Public Class Notepad
         Next
     End Sub
 
-    Private Sub Item_Paste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Item_Paste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_Paste.Click
         For Each Elem In Me.Ribbon_Tab.SelectedTab.Controls
             If TypeOf (Elem) Is RichTextBoxPrintCtrl Then
                 Elem.Paste()
@@ -297,7 +297,7 @@ Partial Public Class Notepad
         Next
     End Sub
 
-    Private Sub Item_UpperCase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Item_UpperCase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_UpperCase.Click
         For Each Elem In Me.Ribbon_Tab.SelectedTab.Controls
             If TypeOf (Elem) Is RichTextBoxPrintCtrl Then
                 ' Assigning SelectedText replaces the selection; with nothing selected an empty
@@ -307,7 +307,7 @@ Partial Public Class Notepad
         Next
     End Sub
 
-    Private Sub Item_LowerCase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Item_LowerCase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_LowerCase.Click
         For Each Elem In Me.Ribbon_Tab.SelectedTab.Controls
             If TypeOf (Elem) Is RichTextBoxPrintCtrl Then
                 Elem.SelectedText = Elem.SelectedText.ToLower
@@ -322,7 +322,7 @@ Partial Public Class Notepad
     Private Sub GroupPanel2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
 
         For Each Elem In Me.Ribbon_Tab.SelectedTab.Controls
             If TypeOf (Elem) Is RichTextBoxPrintCtrl Then
@@ -333,8 +333,9 @@ Partial Public Class Notepad
                     Dim nouveauStyle As FontStyle = fontActuel.Style
 
                     ' The pressed state of btn_gras, not fontActuel.Style, decides whether Bold is
-                    ' added or removed. + and - act as set and clear only while the two agree:
-                    ' adding Bold (1) to a style that already has it gives 2, which is Italic.
+                    ' added or removed. + and - act as set and clear only while the two agree, so
+                    ' font_click, which newtab attaches after this handler, brings the states up
+                    ' to date after each click, as it does for the ribbon buttons.
                     If Me.btn_gras.IsPressed = False Then
                         nouveauStyle = nouveauStyle + FontStyle.Bold
                     Else
@@ -349,15 +350,15 @@ Partial Public Class Notepad
 
     End Sub
 
-    Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX2.Click
         For Each Elem In Me.Ribbon_Tab.SelectedTab.Controls
             If TypeOf (Elem) Is RichTextBoxPrintCtrl Then
                 Try
                     Dim fontActuel As Font = Elem.SelectionFont
                     Dim nouveauStyle As FontStyle = fontActuel.Style
 
-                    ' The same rule holds for Italic (2): the button state decides, and adding it
-                    ' twice gives 4, which is Underline.
+                    ' The same rule holds for Italic (2): the button state decides, and font_click
+                    ' keeps it in step with the text.
                     If Me.btn_italique.IsPressed = False Then
                         nouveauStyle = nouveauStyle + FontStyle.Italic
                     Else
@@ -370,15 +371,15 @@ Partial Public Class Notepad
         Next
     End Sub
 
-    Private Sub ButtonX3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX3.Click
         For Each Elem In Me.Ribbon_Tab.SelectedTab.Controls
             If TypeOf (Elem) Is RichTextBoxPrintCtrl Then
                 Try
                     Dim fontActuel As Font = Elem.SelectionFont
                     Dim nouveauStyle As FontStyle = fontActuel.Style
 
-                    ' The same rule holds for Underline (4): the button state decides, and adding
-                    ' it twice gives 8, which is Strikeout.
+                    ' The same rule holds for Underline (4): the button state decides, and
+                    ' font_click keeps it in step with the text.
                     If Me.btn_souligné.IsPressed = False Then
                         nouveauStyle = nouveauStyle + FontStyle.Underline
                     Else

@@ -3,7 +3,7 @@ Imports System.Drawing.Printing
 Partial Public Class Notepad
     Inherits System.Windows.Forms.Form
 
-    Private Sub ButtonX4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX4.Click
         ' The change goes to every RichTextBoxPrintCtrl in the selected tab, and nothing happens
         ' if there is none. obj is typed Object, so members such as SelectionFont are resolved at
         ' run time.
@@ -15,8 +15,8 @@ Partial Public Class Notepad
                     Dim _font As Font = obj.SelectionFont
                     Dim _style As FontStyle = _font.Style
 
-                    ' The button's pressed state decides whether strikeout is added or removed.
-                    ' The style of the selected text does not.
+                    ' The button's pressed state decides whether strikeout is added or removed;
+                    ' font_click brings it up to date from the selected text after each click.
                     If btn_barré.IsPressed = False Then
                         _style += FontStyle.Strikeout
                     Else
@@ -33,7 +33,7 @@ Partial Public Class Notepad
         Next
     End Sub
 
-    Private Sub ButtonX5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX5.Click
         ' All print dialogs share PrintDocument1, so the page setup choices carry into preview and
         ' print. The printer picked here is stored in the same document's settings.
         PrintDialog1.Document = PrintDocument1
@@ -45,12 +45,12 @@ Partial Public Class Notepad
         End If
     End Sub
 
-    Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem1.Click
         PrintPreviewDialog1.Document = PrintDocument1
         PrintPreviewDialog1.ShowDialog()
     End Sub
 
-    Private Sub ButtonItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem2.Click
         ' PageSetupDialog needs a Document or settings object before ShowDialog.
         PageSetupDialog1.Document = PrintDocument1
         PageSetupDialog1.ShowDialog()
@@ -61,15 +61,15 @@ Partial Public Class Notepad
         PrintPreviewDialog1.ShowDialog()
     End Sub
 
-    Private Sub ButtonX7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Form1.Show()
+    Private Sub ButtonX7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX7.Click
+        AboutBox.Show()
     End Sub
 
     ''' <summary>
     ''' The undo and redo menu items are polled rather than updated by events. With several controls
     ''' the last one decides. With none, the items keep their previous state.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         For Each obj As Object In Ribbon_Tab.SelectedTab.Controls
             If TypeOf obj Is RichTextBoxPrintCtrl Then
                 If obj.CanRedo Then
@@ -115,7 +115,7 @@ Partial Public Class Notepad
         Next
     End Sub
 
-    Private Sub ComboBoxEx1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBoxEx1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEx1.SelectedIndexChanged
         For Each obj As Object In Ribbon_Tab.SelectedTab.Controls
             If TypeOf obj Is RichTextBoxPrintCtrl Then
                 obj.SelectionFont = New Font(CType(ComboBoxEx1.SelectedItem, FontFamily), CInt(obj.SelectionFont.Size), CType(obj.SelectionFont.Style, FontStyle))

@@ -53,7 +53,7 @@ Partial Public Class Notepad
             End If
         Next
     End Sub
-    Private Sub ButtonX6_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX6_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX6.Click
         For Each ftb As Object In Me.Ribbon_Tab.SelectedTab.Controls
             If TypeOf ftb Is RichTextBoxPrintCtrl Then
                 ftb.focus()
@@ -122,7 +122,7 @@ MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         Next
     End Sub
-    Private Sub ButtonX8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX8.Click
         For Each ftb As Object In Me.Ribbon_Tab.SelectedTab.Controls
             If TypeOf ftb Is RichTextBoxPrintCtrl Then
                 ftb.focus()
@@ -158,7 +158,7 @@ MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         Next
     End Sub
-    Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
         For Each ftb As Object In Me.Ribbon_Tab.SelectedTab.Controls
             If TypeOf ftb Is RichTextBoxPrintCtrl Then
                 ftb.focus()
@@ -195,7 +195,7 @@ MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         Next
     End Sub
-    Private Sub ButtonX9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX9.Click
         For Each ftb As Object In Me.Ribbon_Tab.SelectedTab.Controls
             If TypeOf ftb Is RichTextBoxPrintCtrl Then
                 ftb.focus()
@@ -242,7 +242,7 @@ MessageBoxButtons.OK, MessageBoxIcon.Information)
         Next
 
     End Sub
-    Private Sub ButtonX10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX10.Click
         Dim start As Integer
         Dim lenght As Integer
         For Each ftb As Object In Me.Ribbon_Tab.SelectedTab.Controls
@@ -289,13 +289,13 @@ MessageBoxButtons.OK, MessageBoxIcon.Information)
             Me.Panel4.Visible = False
         End If
     End Sub
-    Private Sub PictureBox3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
         ' This hides the find panel through Timer2_Tick, and Save keeps the choice for the next
         ' run.
         My.Settings.Find = "No"
         My.Settings.Save()
     End Sub
-    Private Sub PictureBox7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
         My.Settings.Replace = "No"
         My.Settings.Save()
     End Sub

@@ -1,0 +1,102 @@
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Runs the tests on one UI thread, starts the program's main form (its default instance, as
+''' My.Application does) and answers the modal windows that its controls open.
+''' </summary>
+Public Module Harness
+
+    Private uiThread As Thread
+    Private invoker As Control
+
+    ''' <summary>Runs body on the one UI thread that every test shares.</summary>
+    Public Sub OnUi(ByVal body As Action)
+        If uiThread Is Nothing Then
+            Dim ready As New ManualResetEvent(False)
+            uiThread = New Thread(Sub()
+                                      invoker = New Control()
+                                      invoker.CreateControl()
+                                      ready.Set()
+                                      Application.Run()
+                                  End Sub)
+            uiThread.SetApartmentState(ApartmentState.STA)
+            uiThread.IsBackground = True
+            uiThread.Start()
+            ready.WaitOne()
+        End If
+        invoker.Invoke(body)
+    End Sub
+
+    ''' <summary>The program's main form, as frm_findandreplace reaches it.</summary>
+    Public ReadOnly Property Main As Global.Notepad.Notepad
+        Get
+            Return Global.Notepad.My.MyProject.Forms.Notepad
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Starts a fresh main form with the given command line, as the README's start command does.
+    ''' </summary>
+    Public Function Start(ByVal ParamArray args As String()) As Global.Notepad.Notepad
+        Global.Notepad.My.MyProject.Forms.Notepad = Nothing
+        Dim app As Object = Global.Notepad.My.MyProject.Application
+        GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.NonPublic Or BindingFlags.Instance) _
+            .SetValue(app, New ObjectModel.ReadOnlyCollection(Of String)(args))
+        Main.Show()
+        Application.DoEvents()
+        Return Main
+    End Function
+
+    ''' <summary>Closes the main form without its save prompt.</summary>
+    Public Sub [Stop]()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f IsNot invoker Then f.Dispose()
+        Next
+        Global.Notepad.My.MyProject.Forms.Notepad = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' Runs act, and the first modal window that it opens is handed to answer, which closes it.
+    ''' Returns the window's caption; fails when no window opened.
+    ''' </summary>
+    Public Function Answer(ByVal act As Action, ByVal answerWith As Action(Of Form)) As String
+        Dim before = Application.OpenForms.Cast(Of Form)().ToList()
+        Dim caption As String = Nothing
+        Dim timer As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim opened = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso Not before.Contains(f))
+                                   If opened IsNot Nothing Then
+                                       timer.Stop()
+                                       caption = opened.Text
+                                       answerWith(opened)
+                                   End If
+                               End Sub
+        timer.Start()
+        act()
+        timer.Dispose()
+        Assert.NotNull(caption)
+        Return caption
+    End Function
+
+    ''' <summary>Closes a modal window with the given result.</summary>
+    Public Function Close(ByVal result As DialogResult) As Action(Of Form)
+        Return Sub(f) f.DialogResult = result
+    End Function
+
+    ''' <summary>The editor of the selected document tab.</summary>
+    Public Function Editor() As RichTextBoxPrintCtrl
+        Return Main.Ribbon_Tab.SelectedTab.Controls.OfType(Of RichTextBoxPrintCtrl)().Single()
+    End Function
+
+    ''' <summary>The document tabs: every page of Ribbon_Tab but nbonglets.</summary>
+    Public Function DocumentTabs() As List(Of TabPage)
+        Return Main.Ribbon_Tab.TabPages.Cast(Of TabPage)().Skip(1).ToList()
+    End Function
+
+    ''' <summary>A text in the NotepadStrings of the current UI culture.</summary>
+    Public Function Str(ByVal key As String) As String
+        Return New Resources.ResourceManager("Notepad.NotepadStrings", GetType(Global.Notepad.Notepad).Assembly).GetString(key)
+    End Function
+
+End Module
