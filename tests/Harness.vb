@@ -5,7 +5,7 @@ Imports System.Threading
 ''' Runs the tests on one UI thread, starts the program's main form (its default instance, as
 ''' My.Application does) and answers the modal windows that its controls open.
 ''' </summary>
-Public Module Harness
+Friend Module Harness
 
     Private uiThread As Thread
     Private invoker As Control
@@ -92,6 +92,22 @@ Public Module Harness
     ''' <summary>The document tabs: every page of Ribbon_Tab but nbonglets.</summary>
     Public Function DocumentTabs() As List(Of TabPage)
         Return Main.Ribbon_Tab.TabPages.Cast(Of TabPage)().Skip(1).ToList()
+    End Function
+
+    ''' <summary>The program's My.Settings.</summary>
+    Public ReadOnly Property Settings As Global.Notepad.My.MySettings
+        Get
+            Return Global.Notepad.My.MySettings.Default
+        End Get
+    End Property
+
+    ''' <summary>Writes a file of the given name and text in a fresh folder.</summary>
+    Public Function TempFile(ByVal name As String, ByVal text As String) As String
+        Dim folder = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(folder)
+        Dim file = Path.Combine(folder, name)
+        IO.File.WriteAllText(file, text)
+        Return file
     End Function
 
     ''' <summary>A text in the NotepadStrings of the current UI culture.</summary>
