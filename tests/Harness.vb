@@ -84,6 +84,35 @@ Friend Module Harness
         Return Sub(f) f.DialogResult = result
     End Function
 
+    ''' <summary>
+    ''' Answers a file dialog as a user does who types the file's name and presses Open or Save.
+    ''' </summary>
+    Public Function ChooseFile(ByVal dialog As FileDialog, ByVal file As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
+                   CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = file
+                   CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button).PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>Runs act, closes the message box that it shows and returns the message.</summary>
+    Public Function Message(ByVal act As Action) As String
+        Dim text As String = Nothing
+        Answer(act, Sub(box)
+                        text = CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+                        box.Close()
+                    End Sub)
+        Return text
+    End Function
+
+    ''' <summary>Drops files on a control, raising its DragEnter and DragDrop events.</summary>
+    Public Sub DropFiles(ByVal target As Control, ByVal ParamArray files As String())
+        Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
+        For Each name In {"OnDragEnter", "OnDragDrop"}
+            GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
+        Next
+    End Sub
+
     ''' <summary>The editor of the selected document tab.</summary>
     Public Function Editor() As RichTextBoxPrintCtrl
         Return Main.Ribbon_Tab.SelectedTab.Controls.OfType(Of RichTextBoxPrintCtrl)().Single()
