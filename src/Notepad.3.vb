@@ -110,7 +110,9 @@ Partial Public Class Notepad
             For Each ctrl In Ribbon_Tab.SelectedTab.Controls
                 If TypeOf ctrl Is RichTextBoxPrintCtrl Then
                     ' totaltab is read before any removal, so 2 below means one tab is left
-                    ' afterwards and newtab adds another.
+                    ' afterwards and newtab adds another. The tab before is selected ahead of each
+                    ' removal: Mono cannot remove the selected last tab while its ControlRemoved
+                    ' handler renames nbonglets.
                     Dim totaltab As Integer = Ribbon_Tab.TabCount
                     ' In Visual Basic an empty string equals Nothing, so an empty tab skips the
                     ' prompt and is removed at once.
@@ -128,7 +130,8 @@ Partial Public Class Notepad
                         ' the tab open.
                         If frm_dialog.DialogResult = Windows.Forms.DialogResult.Ignore Then
                             tmp = Ribbon_Tab.SelectedIndex
-                            Ribbon_Tab.TabPages.RemoveAt(Ribbon_Tab.SelectedIndex)
+                            If tmp > 1 Then Ribbon_Tab.SelectedIndex = tmp - 1
+                            Ribbon_Tab.TabPages.RemoveAt(tmp)
                             If totaltab = 2 Then
                                 newtab()
                             End If
@@ -170,14 +173,16 @@ Partial Public Class Notepad
                             ' The tab is removed whether or not the save dialog was confirmed or
                             ' the write succeeded.
                             tmp = Ribbon_Tab.SelectedIndex
-                            Ribbon_Tab.TabPages.RemoveAt(Ribbon_Tab.SelectedIndex)
+                            If tmp > 1 Then Ribbon_Tab.SelectedIndex = tmp - 1
+                            Ribbon_Tab.TabPages.RemoveAt(tmp)
                             If totaltab = 2 Then
                                 newtab()
                             End If
                         End If
                     ElseIf ctrl.Text = Nothing Then
                         tmp = Ribbon_Tab.SelectedIndex
-                        Ribbon_Tab.TabPages.RemoveAt(Ribbon_Tab.SelectedIndex)
+                        If tmp > 1 Then Ribbon_Tab.SelectedIndex = tmp - 1
+                        Ribbon_Tab.TabPages.RemoveAt(tmp)
                     End If
 
                 End If

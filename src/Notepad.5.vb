@@ -268,7 +268,8 @@ Partial Public Class Notepad
     End Sub
 
     Private Sub Item_CloseAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_CloseAll.Click
-        For Each Tab As TabPage In Me.Ribbon_Tab.TabPages
+        ' A copy of the pages, since CloseTab removes them from the collection.
+        For Each Tab As TabPage In Me.Ribbon_Tab.TabPages.Cast(Of TabPage)().ToList()
             CloseTab()
         Next
     End Sub

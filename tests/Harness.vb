@@ -25,7 +25,12 @@ Friend Module Harness
             uiThread.Start()
             ready.WaitOne()
         End If
-        invoker.Invoke(body)
+        ' A window that nothing answers would hold the UI thread: the test fails instead of hanging.
+        Dim running = invoker.BeginInvoke(body)
+        If Not running.AsyncWaitHandle.WaitOne(TimeSpan.FromSeconds(60)) Then
+            Throw New TimeoutException("The UI thread is still busy: a window is waiting for an answer.")
+        End If
+        invoker.EndInvoke(running)
     End Sub
 
     ''' <summary>The program's main form, as frm_findandreplace reaches it.</summary>
@@ -77,6 +82,27 @@ Friend Module Harness
         timer.Dispose()
         Assert.NotNull(caption)
         Return caption
+    End Function
+
+    ''' <summary>
+    ''' Runs act and closes every window that it opens, the topmost first (a window that shows
+    ''' further windows, such as Mono's print preview without a printer, is closed last).
+    ''' Returns the windows seen.
+    ''' </summary>
+    Public Function DismissAll(ByVal act As Action) As List(Of Form)
+        Dim before = Application.OpenForms.Cast(Of Form)().ToList()
+        Dim seen As New List(Of Form)
+        Dim timer As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim top = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible AndAlso Not before.Contains(f))
+                                   If top Is Nothing Then Return
+                                   If Not seen.Contains(top) Then seen.Add(top)
+                                   If top.Modal Then top.DialogResult = DialogResult.Cancel Else top.Close()
+                               End Sub
+        timer.Start()
+        act()
+        timer.Dispose()
+        Return seen
     End Function
 
     ''' <summary>Closes a modal window with the given result.</summary>

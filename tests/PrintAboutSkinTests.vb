@@ -1,0 +1,154 @@
+Imports System.Drawing.Printing
+Imports System.Reflection
+Imports Microsoft.Win32
+
+''' <summary>Printing, print preview, page setup, the About box and the skins.</summary>
+Public Class PrintAboutSkinTests
+    Implements IDisposable
+
+    Private Const SkinKey As String = "Software\Notepad .NET"
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        OnUi(AddressOf Harness.Stop)
+    End Sub
+
+    ''' <summary>
+    ''' Raises PrintDocument1's events as PrintDocument.Print does, on pages of the given margins
+    ''' drawn on a bitmap (Mono's own print controllers need an installed printer). Returns the
+    ''' number of pages.
+    ''' </summary>
+    Private Shared Function PrintPages(ByVal margins As Rectangle) As Integer
+        Dim doc = Main.PrintDocument1
+        Dim raise = Sub(name As String, e As EventArgs) GetType(PrintDocument).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(doc, {e})
+        Dim pages = 0
+        Using page As New Bitmap(850, 1100), g = Graphics.FromImage(page)
+            raise("OnBeginPrint", New PrintEventArgs())
+            Dim e As PrintPageEventArgs
+            Do
+                e = New PrintPageEventArgs(g, margins, New Rectangle(0, 0, 850, 1100), Nothing)
+                raise("OnPrintPage", e)
+                pages += 1
+                Assert.True(pages < 100, "the pages never end")
+            Loop While e.HasMorePages
+        End Using
+        Return pages
+    End Function
+
+    <Fact>
+    Public Sub Print_OkPrintsPrintDocument1_CancelPrintsNothing()
+        OnUi(Sub()
+                 Start()
+                 Main.Ribbon_Options.SelectedTab = Main.TabPage3
+                 Dim begun = 0
+                 AddHandler Main.PrintDocument1.BeginPrint, Sub() begun += 1
+                 Main.PrintDocument1.PrintController = New PreviewPrintController()
+                 For Each print As Action In {Sub() Main.btn_imprimer.PerformClick(), Sub() Main.ButtonX5.PerformClick(), Sub() Main.Pshortcut.PerformClick()}
+                     Answer(print, Close(DialogResult.Cancel))
+                     Assert.Equal(0, begun)
+                     Try
+                         Answer(print, Close(DialogResult.OK))
+                     Catch ex As InvalidPrinterException
+                         ' Without an installed printer, Mono's PrintDocument.Print stops here.
+                     End Try
+                     Assert.Equal(1, begun)
+                     Assert.Same(Main.PrintDocument1, Main.PrintDialog1.Document)
+                     begun = 0
+                 Next
+                 Assert.Equal(Keys.Control Or Keys.P, Main.Pshortcut.ShortcutKeys)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PrintPage_PagesOnThroughTheEditorsTextWithinTheMargins()
+        OnUi(Sub()
+                 Start()
+                 Editor().Text = "one short line"
+                 Assert.Equal(1, PrintPages(New Rectangle(100, 100, 650, 900)))
+
+                 Editor().Text = String.Join(vbLf, Enumerable.Range(1, 150).Select(Function(i) "line " & i))
+                 Dim fullPages = PrintPages(New Rectangle(100, 100, 650, 900))
+                 Assert.True(fullPages >= 2)
+                 Assert.True(PrintPages(New Rectangle(100, 100, 650, 450)) > fullPages)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PreviewAndPageSetup_OpenOnPrintDocument1()
+        OnUi(Sub()
+                 Start()
+                 Main.Ribbon_Options.SelectedTab = Main.TabPage3
+                 ' Without an installed printer, Mono's preview and page setup show an error.
+                 For Each preview As Action In {Sub() Main.btn_aperçu.PerformClick(), Sub() Main.ButtonX5.CreateDropDown().Items(0).PerformClick()}
+                     Main.PrintPreviewDialog1.Document = Nothing
+                     Assert.Contains(Main.PrintPreviewDialog1, DismissAll(preview))
+                     Assert.Same(Main.PrintDocument1, Main.PrintPreviewDialog1.Document)
+                 Next
+                 For Each setup As Action In {Sub() Main.btn_miseenpage.PerformClick(), Sub() Main.ButtonX5.CreateDropDown().Items(1).PerformClick()}
+                     Main.PageSetupDialog1.Document = Nothing
+                     DismissAll(setup)
+                     Assert.Same(Main.PrintDocument1, Main.PageSetupDialog1.Document)
+                 Next
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub About_OpensFromTheAboutTabAndButtonX7()
+        OnUi(Sub()
+                 Start()
+                 Dim title = Str("strAbout") & " Notepad"
+                 Main.Ribbon_Options.SelectedTab = Main.TabPage2
+                 If Environment.OSVersion.Version.Major >= 6 Then
+                     Main.Ribbon_Options.SelectedTab = Main.TabPage1
+                     Dim about = Application.OpenForms.OfType(Of Global.Notepad.AboutBox)().Single()
+                     Assert.True(about.Visible)
+                     Assert.Equal(title, about.Text)
+                     about.Refresh()
+                     about.Close()
+                 Else
+                     Assert.Equal(Str("strNoVista"), Message(Sub() Main.Ribbon_Options.SelectedTab = Main.TabPage1))
+                 End If
+
+                 Main.ButtonX7.PerformClick()
+                 Assert.Same(Global.Notepad.My.MyProject.Forms.AboutBox, Application.OpenForms.OfType(Of Global.Notepad.AboutBox)().Single())
+                 Assert.Equal(title, Global.Notepad.My.MyProject.Forms.AboutBox.Text)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Skins_RepaintTheRibbonsAndComeBackAtTheNextStart()
+        Dim saved = Registry.CurrentUser.CreateSubKey(SkinKey).GetValue("Skin")
+        Try
+            OnUi(Sub()
+                     Start()
+                     Main.Ribbon_Options.SelectedTab = Main.TabPage3
+                     Dim skins = {(Main.btn_bleu, mRibbon.ColorScheme.Blue, "0"), (Main.btn_gris, mRibbon.ColorScheme.Gray, "1"), (Main.btn_default, mRibbon.ColorScheme.Default, "2")}
+                     Dim strips As New List(Of Color)
+                     For Each skin In skins
+                         skin.Item1.PerformClick()
+                         Assert.Equal(skin.Item2, mRibbon.RibbonControl.ColorScheme)
+                         Assert.Equal(skin.Item3, Registry.CurrentUser.OpenSubKey(SkinKey).GetValue("Skin"))
+                         Using shot As New Bitmap(Main.Ribbon_Options.Width, Main.Ribbon_Options.Height)
+                             Main.Ribbon_Options.DrawToBitmap(shot, New Rectangle(Point.Empty, shot.Size))
+                             strips.Add(shot.GetPixel(shot.Width - 3, 3))
+                         End Using
+                     Next
+                     Assert.Equal(3, strips.Distinct().Count())
+
+                     For Each skin In skins
+                         Registry.CurrentUser.CreateSubKey(SkinKey).SetValue("Skin", skin.Item3)
+                         mRibbon.RibbonControl.ColorScheme = mRibbon.ColorScheme.Black
+                         Harness.Stop()
+                         Start()
+                         Assert.Equal(skin.Item2, mRibbon.RibbonControl.ColorScheme)
+                     Next
+                 End Sub)
+        Finally
+            If saved Is Nothing Then
+                Registry.CurrentUser.CreateSubKey(SkinKey).DeleteValue("Skin", False)
+            Else
+                Registry.CurrentUser.CreateSubKey(SkinKey).SetValue("Skin", saved)
+            End If
+        End Try
+    End Sub
+
+End Class
