@@ -8,6 +8,13 @@ Partial Public Class Notepad
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' Mono registers a menu item's shortcut only when its keys are set while the item stands
+        ' on its laid-out menu; InitializeComponent sets them before that, so they are set again.
+        For Each item As ToolStripMenuItem In MenuStrip1.Items
+            Dim shortcut As Keys = item.ShortcutKeys
+            item.ShortcutKeys = Keys.None
+            item.ShortcutKeys = shortcut
+        Next
     End Sub
 
     'Form remplace la méthode Dispose pour nettoyer la liste des composants.

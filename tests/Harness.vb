@@ -131,6 +131,17 @@ Friend Module Harness
         Return text
     End Function
 
+    ''' <summary>Presses a key combination in the editor, as its command keys are processed.</summary>
+    Public Function PressKeys(ByVal keyData As Keys) As Boolean
+        Dim msg = Windows.Forms.Message.Create(Editor().Handle, &H100, IntPtr.Zero, IntPtr.Zero)
+        Return CBool(GetType(Control).GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Editor(), {msg, keyData}))
+    End Function
+
+    ''' <summary>Clicks a control through its protected OnClick, as a PictureBox is clicked.</summary>
+    Public Sub ClickPicture(ByVal box As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Drops files on a control, raising its DragEnter and DragDrop events.</summary>
     Public Sub DropFiles(ByVal target As Control, ByVal ParamArray files As String())
         Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)

@@ -42,7 +42,7 @@ Public Class PrintAboutSkinTests
                  Dim begun = 0
                  AddHandler Main.PrintDocument1.BeginPrint, Sub() begun += 1
                  Main.PrintDocument1.PrintController = New PreviewPrintController()
-                 For Each print As Action In {Sub() Main.btn_imprimer.PerformClick(), Sub() Main.ButtonX5.PerformClick(), Sub() Main.Pshortcut.PerformClick()}
+                 For Each print As Action In {Sub() Main.btn_imprimer.PerformClick(), Sub() Main.ButtonX5.PerformClick(), Sub() PressKeys(Keys.Control Or Keys.P)}
                      Answer(print, Close(DialogResult.Cancel))
                      Assert.Equal(0, begun)
                      Try
@@ -54,7 +54,6 @@ Public Class PrintAboutSkinTests
                      Assert.Same(Main.PrintDocument1, Main.PrintDialog1.Document)
                      begun = 0
                  Next
-                 Assert.Equal(Keys.Control Or Keys.P, Main.Pshortcut.ShortcutKeys)
              End Sub)
     End Sub
 

@@ -50,4 +50,19 @@ Public Class StartTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Start_UnderAGermanUi_TitlesAndCountsTheTabsInGerman()
+        OnUi(Sub()
+                 Dim ui = Threading.Thread.CurrentThread.CurrentUICulture
+                 Try
+                     Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo("de-DE")
+                     Dim f = Start()
+                     Assert.Equal("Neu 1", f.Ribbon_Tab.SelectedTab.Text)
+                     Assert.Equal("1 Registerkarte geöffnet", f.nbonglets.Text)
+                 Finally
+                     Threading.Thread.CurrentThread.CurrentUICulture = ui
+                 End Try
+             End Sub)
+    End Sub
+
 End Class

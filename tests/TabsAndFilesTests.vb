@@ -8,11 +8,6 @@ Public Class TabsAndFilesTests
         OnUi(AddressOf Harness.Stop)
     End Sub
 
-    ' Clicks a PictureBox through its protected OnClick.
-    Private Sub ClickPicture(ByVal box As PictureBox)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
-    End Sub
-
     ' Runs act, answering the modal windows it opens in turn (frm_dialog each time it shows);
     ' fails when more open (closing them).
     Private Sub AnswerEach(ByVal act As Action, ByVal ParamArray answers As Action(Of Form)())
@@ -57,7 +52,7 @@ Public Class TabsAndFilesTests
         OnUi(Sub()
                  Dim f = Start()
                  Dim clicks As Action() = {Sub() f.btn_nouveau.PerformClick(), Sub() ClickPicture(f.PictureBox18),
-                                           Sub() f.Nshortcut.PerformClick(), Sub() f.Item_New.PerformClick()}
+                                           Sub() Assert.True(PressKeys(Keys.Control Or Keys.N)), Sub() f.Item_New.PerformClick()}
                  Dim n = 1
                  For Each click In clicks
                      click()
@@ -83,7 +78,7 @@ Public Class TabsAndFilesTests
                  Assert.Equal("notes", f.Ribbon_Tab.SelectedTab.Text)
                  Assert.Equal("first" & vbLf & "second", Editor().Text)
 
-                 Answer(Sub() f.Oshortcut.PerformClick(), ChooseFile(f.OpenFileDialog1, rtf))
+                 Answer(Sub() PressKeys(Keys.Control Or Keys.O), ChooseFile(f.OpenFileDialog1, rtf))
                  Assert.Equal("styled", f.Ribbon_Tab.SelectedTab.Text)
                  Assert.Equal("Bold plain", Editor().Text.TrimEnd())
                  Editor().Select(0, 4)
@@ -112,7 +107,7 @@ Public Class TabsAndFilesTests
 
                  Editor().Select(0, 5)
                  Editor().SelectionFont = New Font(Editor().Font, FontStyle.Bold)
-                 Answer(Sub() f.Sshortcut.PerformClick(), ChooseFile(f.SaveFileDialog1, rtf))
+                 Answer(Sub() PressKeys(Keys.Control Or Keys.S), ChooseFile(f.SaveFileDialog1, rtf))
                  Assert.Contains("\b saved\b0", IO.File.ReadAllText(rtf))
              End Sub)
     End Sub
