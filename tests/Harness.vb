@@ -131,22 +131,35 @@ Friend Module Harness
         Return text
     End Function
 
+    ''' <summary>
+    ''' Calls a protected method of the framework's, as the framework itself does; what the call
+    ''' throws is thrown as it is.
+    ''' </summary>
+    Public Function CallProtected(ByVal target As Object, ByVal type As Type, ByVal name As String, ByVal ParamArray args As Object()) As Object
+        Try
+            Return type.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
+        Catch ex As TargetInvocationException
+            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+            Return Nothing
+        End Try
+    End Function
+
     ''' <summary>Presses a key combination in the editor, as its command keys are processed.</summary>
     Public Function PressKeys(ByVal keyData As Keys) As Boolean
         Dim msg = Windows.Forms.Message.Create(Editor().Handle, &H100, IntPtr.Zero, IntPtr.Zero)
-        Return CBool(GetType(Control).GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Editor(), {msg, keyData}))
+        Return CBool(CallProtected(Editor(), GetType(Control), "ProcessCmdKey", msg, keyData))
     End Function
 
     ''' <summary>Clicks a control through its protected OnClick, as a PictureBox is clicked.</summary>
     Public Sub ClickPicture(ByVal box As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+        CallProtected(box, GetType(Control), "OnClick", EventArgs.Empty)
     End Sub
 
     ''' <summary>Drops files on a control, raising its DragEnter and DragDrop events.</summary>
     Public Sub DropFiles(ByVal target As Control, ByVal ParamArray files As String())
         Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
         For Each name In {"OnDragEnter", "OnDragDrop"}
-            GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
+            CallProtected(target, GetType(Control), name, e)
         Next
     End Sub
 

@@ -19,7 +19,7 @@ Public Class PrintAboutSkinTests
     ''' </summary>
     Private Shared Function PrintPages(ByVal margins As Rectangle) As Integer
         Dim doc = Main.PrintDocument1
-        Dim raise = Sub(name As String, e As EventArgs) GetType(PrintDocument).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(doc, {e})
+        Dim raise = Sub(name As String, e As EventArgs) CallProtected(doc, GetType(PrintDocument), name, e)
         Dim pages = 0
         Using page As New Bitmap(850, 1100), g = Graphics.FromImage(page)
             raise("OnBeginPrint", New PrintEventArgs())
