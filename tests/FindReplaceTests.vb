@@ -1,4 +1,3 @@
-Imports System.Threading
 
 ''' <summary>The find-and-replace window, the find and replace bars, and showing the bars.</summary>
 Public Class FindReplaceTests
@@ -25,14 +24,6 @@ Public Class FindReplaceTests
                                   End Sub)
         Assert.Equal(Str("strNoMatches"), caption)
         Assert.Equal(Str("str") & word & Str("strNotFound"), message)
-    End Sub
-
-    ''' <summary>Lets Timer2 tick, which shows or hides the bars from the settings.</summary>
-    Private Shared Sub LetTimersTick()
-        For i = 1 To 5
-            Application.DoEvents()
-            Thread.Sleep(20)
-        Next
     End Sub
 
     Private Shared Function LastWindow() As Global.Notepad.frm_findandreplace

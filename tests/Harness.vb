@@ -163,6 +163,14 @@ Friend Module Harness
         Next
     End Sub
 
+    ''' <summary>Lets the form's timers tick: Timer1 polls undo and redo, Timer2 the bars.</summary>
+    Public Sub LetTimersTick()
+        For i = 1 To 15
+            Application.DoEvents()
+            Thread.Sleep(20)
+        Next
+    End Sub
+
     ''' <summary>The editor of the selected document tab.</summary>
     Public Function Editor() As RichTextBoxPrintCtrl
         Return Main.Ribbon_Tab.SelectedTab.Controls.OfType(Of RichTextBoxPrintCtrl)().Single()
