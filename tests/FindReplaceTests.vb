@@ -19,7 +19,7 @@ Public Class FindReplaceTests
     Private Shared Sub AssertNotFound(ByVal act As Action, ByVal word As String)
         Dim message As String = Nothing
         Dim caption = Answer(act, Sub(box)
-                                      message = CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
+                                      message = MessageText(box)
                                       box.Close()
                                   End Sub)
         Assert.Equal(Str("strNoMatches"), caption)

@@ -121,11 +121,16 @@ Friend Module Harness
                End Sub
     End Function
 
+    ''' <summary>The message of a message box that is shown.</summary>
+    Public Function MessageText(ByVal box As Form) As String
+        Return CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+    End Function
+
     ''' <summary>Runs act, closes the message box that it shows and returns the message.</summary>
     Public Function Message(ByVal act As Action) As String
         Dim text As String = Nothing
         Answer(act, Sub(box)
-                        text = CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+                        text = MessageText(box)
                         box.Close()
                     End Sub)
         Return text

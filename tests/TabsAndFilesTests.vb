@@ -34,7 +34,7 @@ Public Class TabsAndFilesTests
     ' Adds a message box's text to found and closes it.
     Private Function ReadMessage(ByVal found As List(Of String)) As Action(Of Form)
         Return Sub(box)
-                   found.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+                   found.Add(MessageText(box))
                    box.Close()
                End Sub
     End Function
