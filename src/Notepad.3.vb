@@ -110,9 +110,10 @@ Partial Public Class Notepad
             For Each ctrl In Ribbon_Tab.SelectedTab.Controls
                 If TypeOf ctrl Is RichTextBoxPrintCtrl Then
                     ' totaltab is read before any removal, so 2 below means one tab is left
-                    ' afterwards and newtab adds another. The tab before is selected ahead of each
+                    ' afterwards and newtab adds another. The page before is selected ahead of each
                     ' removal: Mono cannot remove the selected last tab while its ControlRemoved
-                    ' handler renames nbonglets.
+                    ' handler renames nbonglets, and shows no page after removing the selected first
+                    ' tab, so the tab after it is selected once it is gone.
                     Dim totaltab As Integer = Ribbon_Tab.TabCount
                     ' In Visual Basic an empty string equals Nothing, so an empty tab skips the
                     ' prompt and is removed at once.
@@ -130,8 +131,9 @@ Partial Public Class Notepad
                         ' the tab open.
                         If frm_dialog.DialogResult = Windows.Forms.DialogResult.Ignore Then
                             tmp = Ribbon_Tab.SelectedIndex
-                            If tmp > 1 Then Ribbon_Tab.SelectedIndex = tmp - 1
+                            Ribbon_Tab.SelectedIndex = tmp - 1
                             Ribbon_Tab.TabPages.RemoveAt(tmp)
+                            If tmp = 1 And totaltab > 2 Then Ribbon_Tab.SelectedIndex = tmp
                             If totaltab = 2 Then
                                 newtab()
                             End If
@@ -165,24 +167,28 @@ Partial Public Class Notepad
                                             End With
                                     End Select
                                     Ribbon_Tab.SelectedTab.Text = IO.Path.GetFileNameWithoutExtension(path)
-
+                                    ' The tab is removed only once the file is written: Cancel in the save
+                                    ' dialog, or a failed write, keeps it open with its text.
+                                    tmp = Ribbon_Tab.SelectedIndex
+                                    Ribbon_Tab.SelectedIndex = tmp - 1
+                                    Ribbon_Tab.TabPages.RemoveAt(tmp)
+                                    If tmp = 1 And totaltab > 2 Then Ribbon_Tab.SelectedIndex = tmp
+                                    If totaltab = 2 Then
+                                        newtab()
+                                    End If
                                 End If
                             Catch ex As Exception
                                 MsgBox(rm.GetString("strMsgboxError"), MsgBoxStyle.Critical)
                             End Try
-                            ' The tab is removed whether or not the save dialog was confirmed or
-                            ' the write succeeded.
-                            tmp = Ribbon_Tab.SelectedIndex
-                            If tmp > 1 Then Ribbon_Tab.SelectedIndex = tmp - 1
-                            Ribbon_Tab.TabPages.RemoveAt(tmp)
-                            If totaltab = 2 Then
-                                newtab()
-                            End If
                         End If
                     ElseIf ctrl.Text = Nothing Then
                         tmp = Ribbon_Tab.SelectedIndex
-                        If tmp > 1 Then Ribbon_Tab.SelectedIndex = tmp - 1
+                        Ribbon_Tab.SelectedIndex = tmp - 1
                         Ribbon_Tab.TabPages.RemoveAt(tmp)
+                        If tmp = 1 And totaltab > 2 Then Ribbon_Tab.SelectedIndex = tmp
+                        If totaltab = 2 Then
+                            newtab()
+                        End If
                     End If
 
                 End If

@@ -209,6 +209,64 @@ Public Class TabsAndFilesTests
              End Sub)
     End Sub
 
+    ' Mono shows no page after removing the selected first tab.
+    <Fact>
+    Public Sub CloseTab_TheFirstOfThree_ShowsTheNextTabsPageAndEditor()
+        OnUi(Sub()
+                 Dim f = Start()
+                 f.btn_nouveau.PerformClick()
+                 f.btn_nouveau.PerformClick()
+                 Dim tabs = DocumentTabs()
+                 f.Ribbon_Tab.SelectedTab = tabs(1)
+                 Editor().Text = "second"
+                 f.Ribbon_Tab.SelectedTab = tabs(0)
+                 f.btn_suppronglet.PerformClick()
+                 Assert.Equal({tabs(1), tabs(2)}, DocumentTabs())
+                 Assert.Same(tabs(1), f.Ribbon_Tab.SelectedTab)
+                 Assert.True(tabs(1).Visible)
+                 Assert.True(Editor().Visible)
+                 Assert.Equal("second", Editor().Text)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CloseTab_TheLastEmptyTab_AndCloseAllOfEmptyTabs_LeaveOneFreshTab()
+        OnUi(Sub()
+                 Dim f = Start()
+                 Dim first = DocumentTabs().Single()
+                 ClickPicture(f.PictureBox19)
+                 Assert.NotSame(first, DocumentTabs().Single())
+                 Assert.Equal("", Editor().Text)
+                 f.btn_nouveau.PerformClick()
+                 Dim tabs = DocumentTabs()
+                 f.Item_CloseAll.PerformClick()
+                 Assert.Empty(tabs.Intersect(DocumentTabs()))
+                 Assert.Same(DocumentTabs().Single(), f.Ribbon_Tab.SelectedTab)
+                 Assert.Equal("", Editor().Text)
+                 Assert.Equal("1 " & Str("strTabOpened"), f.nbonglets.Text)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClosePrompt_SaveThenCancelOrAFailedWrite_KeepsTheTabAndItsText()
+        Dim folder = NewFolder()
+        OnUi(Sub()
+                 Dim f = Start()
+                 Dim kept = DocumentTabs().Single()
+                 Editor().Text = "keep me"
+                 Dim found As New List(Of String)
+                 AnswerEach(Sub() f.btn_suppronglet.PerformClick(), Close(DialogResult.OK), Close(DialogResult.Cancel))
+                 AnswerEach(Sub() f.btn_suppronglet.PerformClick(), Close(DialogResult.OK),
+                            Sub(d)
+                                ChooseFile(f.SaveFileDialog1, Path.Combine(folder, "lost.txt"))(d)
+                                Directory.Delete(folder, True)
+                            End Sub, ReadMessage(found))
+                 Assert.Equal({Str("strMsgboxError")}, found)
+                 Assert.Equal({kept}, DocumentTabs())
+                 Assert.Equal("keep me", Editor().Text)
+             End Sub)
+    End Sub
+
     ' On Mono, For Each over the live TabPages would stop early as CloseTab shrinks them.
     <Fact>
     Public Sub CloseAll_FromTheMenu_AsksForEachTabWithText()
