@@ -256,15 +256,36 @@ MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' replacement text box.
                 start = ftb.SelectionStart
                 lenght = ftb.SelectionLength
-                ' Replace runs over the RTF markup rather than Text, so the surrounding formatting
-                ' stays. It always matches case-sensitively, using Replace's default binary
-                ' compare, and chk_casse has no effect here. Both the search and replacement texts
-                ' are trimmed first.
-                ftb.Rtf = Replace(ftb.Rtf, Trim(txt_recherche.Text), Trim(txt_remplace.Text))
+                ' Every match in the text is replaced, so the formatting stays. chk_casse decides
+                ' the case, as for ButtonX9. Both the search and replacement texts are trimmed
+                ' first.
+                Dim compareCase As CompareMethod
+                If chk_casse.Checked Then
+                    compareCase = CompareMethod.Binary
+                Else
+                    compareCase = CompareMethod.Text
+                End If
+                ReplaceAll(ftb, Trim(txt_recherche.Text), Trim(txt_remplace.Text), compareCase)
                 ftb.SelectionStart = start
                 ftb.SelectionLength = lenght
             End If
         Next
+    End Sub
+    ''' <summary>
+    ''' Replaces every match of findText in the editor's text, each found with InStr, selected and
+    ''' overwritten, so that the formatting and the RTF codes stay. An empty findText changes
+    ''' nothing.
+    ''' </summary>
+    Friend Sub ReplaceAll(ByVal ftb As Object, ByVal findText As String, ByVal replaceText As String, ByVal compareCase As CompareMethod)
+        If findText = "" Then Exit Sub
+        Dim startIndex As Integer = InStr(1, ftb.Text, findText, compareCase)
+        Do While startIndex <> 0
+            ftb.Select((startIndex - 1), findText.Length)
+            ftb.SelectedText = replaceText
+            ' The search goes on after the replacement, so a replacement holding the search text
+            ' is not replaced again.
+            startIndex = InStr(startIndex + replaceText.Length, ftb.Text, findText, compareCase)
+        Loop
     End Sub
     Private Sub ButtonX18_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX18.Click
         Form3.Show()

@@ -104,21 +104,27 @@ Public Class frm_findandreplace
     End Sub
 
     ''' <summary>
-    ''' chk_casse is not consulted here. Both strings are trimmed, unlike in the single-match
-    ''' handlers.
+    ''' chk_casse decides the case, as for btn_remplacer. Both strings are trimmed, unlike in the
+    ''' single-match handlers.
     ''' </summary>
     Private Sub btn_ttremplacer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ttremplacer.Click
         Dim Myobj As Object
         Dim iTextStart As Integer
         Dim iTextLen As Integer
+        Dim intcasse As Microsoft.VisualBasic.CompareMethod
+        If chk_casse.Checked Then
+            intcasse = CompareMethod.Binary
+        Else
+            intcasse = CompareMethod.Text
+        End If
         For Each Myobj In Notepad.Ribbon_Tab.SelectedTab.Controls
             If TypeOf Myobj Is RichTextBoxPrintCtrl Then
                 iTextStart = Myobj.SelectionStart
                 iTextLen = Myobj.SelectionLength
-                ' A count of -1 replaces every occurrence in the Rtf string, formatting codes
-                ' included.
-                Myobj.Rtf = Replace(Myobj.Rtf, Trim(Me.txt_recherche.Text), Trim(Me.txt_remplace.Text), 1, -1)   ' Replace all occurrences.
-                ' Assigning Rtf reloads the content, so the selection saved above is put back.
+                ' Every match in the editor's text is replaced, its formatting and the RTF codes
+                ' left alone.
+                Notepad.ReplaceAll(Myobj, Trim(Me.txt_recherche.Text), Trim(Me.txt_remplace.Text), intcasse)
+                ' Replacing moves the selection, so the selection saved above is put back.
                 Myobj.SelectionStart = iTextStart
                 Myobj.SelectionLength = iTextLen
                 Notepad.Focus()

@@ -3,7 +3,6 @@
 Public Class FindReplaceTests
     Implements IDisposable
 
-    ' Replacing all goes through the RTF, after which Mono's editor ends the text with a line break.
     Private Const Text As String = "Apple pie" & vbLf & "an apple tart, APPLE juice"
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -69,13 +68,77 @@ Public Class FindReplaceTests
                  w.txt_recherche.Text = "pear "
                  w.txt_remplace.Text = " plum"
                  w.btn_ttremplacer.PerformClick()
-                 Assert.Equal("Apple pie" & vbLf & "an plum tart, APPLE juice", Editor().Text.TrimEnd())
+                 Assert.Equal("Apple pie" & vbLf & "an plum tart, APPLE juice", Editor().Text)
                  w.Close()
 
                  Dim windows = Application.OpenForms.OfType(Of Global.Notepad.frm_findandreplace)().Count()
                  Assert.True(PressKeys(Keys.Control Or Keys.F))
                  Assert.True(PressKeys(Keys.Control Or Keys.H))
                  Assert.Equal(windows + 2, Application.OpenForms.OfType(Of Global.Notepad.frm_findandreplace)().Count())
+             End Sub)
+    End Sub
+
+    ' The ribbon's buttons leave the focus in the editor, which shows its selection only while focused.
+    <Fact>
+    Public Sub Window_FromTheRibbon_ShowsTheMatchInTheFocusedEditor()
+        OnUi(Sub()
+                 Start()
+                 Editor().Text = Text
+                 Main.Ribbon_Options.SelectedTab = Main.TabPage2
+                 Editor().Focus()
+                 ' The mouse pressed and released on the ribbon button, as a user clicks it.
+                 For Each msg In {&H201, &H202}
+                     CallProtected(Main.btn_recherche, GetType(Control), "WndProc", Windows.Forms.Message.Create(Main.btn_recherche.Handle, msg, New IntPtr(1), IntPtr.Zero))
+                 Next
+                 Dim w = LastWindow()
+                 w.txt_Find.Text = "tart"
+                 w.btn_recherche.PerformClick()
+                 AssertSelected("tart")
+                 Assert.True(Editor().Focused)
+             End Sub)
+    End Sub
+
+    ' Replace all once ran over the RTF, rewriting its codes, and took no heed of Match case.
+    <Fact>
+    Public Sub ReplaceAll_FromWindowAndBar_ChangesTheTextOnly_MatchingCaseAsTicked()
+        OnUi(Sub()
+                 Settings.Replace = "Yes"
+                 Start()
+                 Main.btn_remplace.PerformClick()
+                 Dim w = LastWindow()
+                 Dim replacers As Action(Of String, String, Boolean)() = {
+                     Sub(find, replacement, matchCase)
+                         w.txt_recherche.Text = find
+                         w.txt_remplace.Text = replacement
+                         w.chk_casse.Checked = matchCase
+                         w.btn_ttremplacer.PerformClick()
+                     End Sub,
+                     Sub(find, replacement, matchCase)
+                         Main.txt_recherche.Text = find
+                         Main.txt_remplace.Text = replacement
+                         Main.chk_casse.Checked = matchCase
+                         Main.ButtonX10.PerformClick()
+                     End Sub}
+                 For Each replaceAll In replacers
+                     Editor().Text = "cat Cat cat dog CAT cat"
+                     replaceAll("cat", "bird", False)
+                     Assert.Equal("bird bird bird dog bird bird", Editor().Text)
+                     Editor().Text = "cat Cat cat dog CAT cat"
+                     replaceAll("cat", "bird", True)
+                     Assert.Equal("bird Cat bird dog CAT bird", Editor().Text)
+
+                     Editor().Rtf = "{\rtf1\ansi{\fonttbl{\f0 Arial;}}{\colortbl ;\red255\green0\blue0;}\f0\fs20 a \b red\b0  fox\par \cf1 golf\cf0  par end}"
+                     For Each pair In {({"red", "blue"}), ({"par", "golf"}), ({"f", "ph"}), ({"zebra", "x"})}
+                         replaceAll(pair(0), pair(1), False)
+                     Next
+                     Assert.Equal("a blue phox" & vbLf & "golph golph end", Editor().Text)
+                     Editor().Select(2, 4)
+                     Assert.True(Editor().SelectionFont.Bold)
+                     Editor().Select(12, 5)
+                     Assert.Equal(Color.FromArgb(255, 0, 0).ToArgb(), Editor().SelectionColor.ToArgb())
+                     Editor().Select(18, 5)
+                     Assert.Equal(Color.Black.ToArgb(), Editor().SelectionColor.ToArgb())
+                 Next
              End Sub)
     End Sub
 
@@ -126,7 +189,7 @@ Public Class FindReplaceTests
                  AssertNotFound(Sub() ClickPicture(Main.PictureBox4), "apple")
                  Main.txt_recherche.Text = "APPLE"
                  Main.ButtonX10.PerformClick()
-                 Assert.Equal("Apple pie" & vbLf & "an pear tart, pear juice", Editor().Text.TrimEnd())
+                 Assert.Equal("Apple pie" & vbLf & "an pear tart, pear juice", Editor().Text)
 
                  ClickPicture(Main.PictureBox7)
                  LetTimersTick()

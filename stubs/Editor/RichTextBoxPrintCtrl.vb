@@ -26,4 +26,26 @@ Public Class RichTextBoxPrintCtrl
         Return charFrom + fitted
     End Function
 
+    ' Mono's RichTextBox gives text set through SelectedText the format of the character before the
+    ' selection; on Windows it takes that of the first selected character. So on Mono the text takes
+    ' the place of the rest of the selection, just after that character, which then goes.
+    Public Shadows Property SelectedText As String
+        Get
+            Return MyBase.SelectedText
+        End Get
+        Set(value As String)
+            ' Mono miscounts a selection that holds a line break, so such a selection is left to it.
+            Dim start = SelectionStart, selected = MyBase.SelectedText
+            If selected = "" OrElse selected.Contains(vbLf) OrElse Type.GetType("Mono.Runtime") Is Nothing Then
+                MyBase.SelectedText = value
+                Return
+            End If
+            [Select](start + 1, selected.Length - 1)
+            MyBase.SelectedText = value
+            [Select](start, 1)
+            MyBase.SelectedText = ""
+            [Select](start + value.Length, 0)
+        End Set
+    End Property
+
 End Class

@@ -1,5 +1,6 @@
 ' Stand-in for the mRibbon control library's RibbonItem and RibbonButton: flat buttons showing their
 ' Text and Image, drawn highlighted while IsPressed is set (the form's code sets it, a click does not).
+' A click leaves the keyboard focus, and so the selection, in the document the item acts on.
 
 Namespace mRibbon
 
@@ -15,6 +16,12 @@ Namespace mRibbon
             BackColor = Drawing.Color.Transparent
             FlatStyle = FlatStyle.Flat
             FlatAppearance.BorderSize = 0
+            SetStyle(ControlStyles.Selectable, False)
+        End Sub
+
+        ' Button.PerformClick clicks only a selectable control; a ribbon item is clicked all the same.
+        Public Shadows Sub PerformClick()
+            OnClick(EventArgs.Empty)
         End Sub
 
         Public Property IsPressed As Boolean
