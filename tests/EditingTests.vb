@@ -68,6 +68,20 @@ Public Class EditingTests
     End Sub
 
     <Fact>
+    Public Sub Paste_AtTheEndOfTheLastLine_OfATextEndingWithALineBreak()
+        OnUi(Sub()
+            For i = 0 To 2
+                Dim ed = Begin()
+                ed.Text = Body & vbLf
+                ed.Select(4, 3) : Press(Main.Copier)
+                ed.Select(Body.Length, 0) : Press(New Object() {Main.Coller, Main.Item_Paste, Main.PictureBox17}(i))
+                ed.SelectedText = "!"   ' the program goes on, the caret after the pasted text
+                Assert.Equal(Body & "two!" & vbLf, ed.Text)
+            Next
+        End Sub)
+    End Sub
+
+    <Fact>
     Public Sub UndoRedo_FromRibbonAndMenu_ItemsEnabledOnlyWhileTheEditorCan()
         OnUi(Sub()
             Dim ed = Begin()

@@ -26,4 +26,25 @@ Public Class RichTextBoxPrintCtrl
         Return charFrom + fitted
     End Function
 
+    ' Mono's RichTextBox puts the caret one line past the RTF that it pastes (its own copies end
+    ' with \par): past the empty last line of a text ending with a line break, Document.PositionCaret
+    ' throws NullReferenceException and leaves the document suspended. For a paste that ends at the
+    ' end of the last text line, a character added at the very end gives the caret a line to go to.
+    ' Overloads, not Shadows, keeps Paste(DataFormats.Format) for the callers that name a format.
+    Public Overloads Sub Paste()
+        Dim start = SelectionStart, ending = start + SelectionLength
+        If Type.GetType("Mono.Runtime") Is Nothing OrElse ending <> TextLength - 1 OrElse Not Text.EndsWith(vbLf) OrElse Not Clipboard.ContainsText(TextDataFormat.Rtf) Then
+            MyBase.Paste()
+            Return
+        End If
+        AppendText(" ")
+        Dim before = TextLength
+        [Select](start, ending - start)
+        MyBase.Paste()
+        Dim caret = ending + TextLength - before
+        [Select](TextLength - 1, 1)
+        SelectedText = ""
+        [Select](caret, 0)
+    End Sub
+
 End Class
