@@ -256,6 +256,21 @@ Public Class TabsAndFilesTests
     End Sub
 
     <Fact>
+    Public Sub Duplicate_AnRtfFileEndingWithALineBreak_CopiesItsTextAndStyles()
+        Dim rtf = TempFile("styled.rtf", "{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0\fs20 \b Bold\b0  and \i slanted\i0\par}")
+        OnUi(Sub()
+                 Dim f = Start(rtf)
+                 f.Item_Duplicate.PerformClick()
+                 Assert.Equal(2, DocumentTabs().Count)
+                 Assert.Equal("Bold and slanted", Editor().Text.TrimEnd())
+                 Editor().Select(0, 4)
+                 Assert.True(Editor().SelectionFont.Bold)
+                 Editor().Select(9, 7)
+                 Assert.True(Editor().SelectionFont.Italic)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Drop_TextOrRtfOnTheEditor_LoadsItIntoTheCurrentTab()
         Dim txt = TempFile("dropped.html", "<p>hi</p>")
         Dim rtf = TempFile("dropped.rtf", "{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0\fs20 \i Slanted\i0  plain\par}")

@@ -47,4 +47,11 @@ Public Class RichTextBoxPrintCtrl
         [Select](caret, 0)
     End Sub
 
+    ' Mono's SelectAll selects nothing when an RTF text ends with a line break, so that Copy puts
+    ' an RTF without text on the clipboard.
+    Public Shadows Sub SelectAll()
+        MyBase.SelectAll()
+        If SelectionLength < TextLength Then [Select](0, TextLength)
+    End Sub
+
 End Class
