@@ -35,6 +35,24 @@ Public Class EditingTests
         End Using
     End Function
 
+    ' The style buttons: ribbon, toolbar and the style that they toggle.
+    Private Shared Function StyleJobs() As (mRibbon.RibbonItem, Button, FontStyle)()
+        Return {(Main.btn_gras, Main.ButtonX1, FontStyle.Bold), (Main.btn_italique, Main.ButtonX2, FontStyle.Italic),
+            (Main.btn_souligné, Main.ButtonX3, FontStyle.Underline), (Main.btn_barré, Main.ButtonX4, FontStyle.Strikeout)}
+    End Function
+
+    ' Selects as the keys do: the caret put at start, then Shift+Right pressed length times
+    ' (Mono reads Shift from its X keyboard state).
+    Private Shared Sub SelectWithKeys(ed As RichTextBox, start As Integer, length As Integer)
+        Dim x11 = Type.GetType("System.Windows.Forms.XplatUIX11, System.Windows.Forms").GetField("Keyboard", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim state = CType(x11.GetType().GetField("key_state_table", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(x11), Byte())
+        ed.Select(start, 0) : state(Keys.ShiftKey) = &H80
+        For i = 1 To length
+            CallProtected(ed, GetType(TextBoxBase), "WndProc", Windows.Forms.Message.Create(ed.Handle, &H100, New IntPtr(Keys.Right), IntPtr.Zero))
+        Next
+        state(Keys.ShiftKey) = 0
+    End Sub
+
     ' Opens FontDialog1 from RibbonGroup3's launcher; work uses the dialog's parts.
     Private Shared Sub OpenFontDialog(work As Action)
         Answer(Sub() Main.RibbonGroup3.LauncherButton.PerformClick(), Sub(f) work())
@@ -129,10 +147,7 @@ Public Class EditingTests
     Public Sub Styles_EachButtonTogglesTheSelectionsStyle_ASecondClickTakesItOff()
         OnUi(Sub()
             Dim ed = Begin()
-            Dim jobs As (mRibbon.RibbonItem, Button, FontStyle)() = {(Main.btn_gras, Main.ButtonX1, FontStyle.Bold),
-                (Main.btn_italique, Main.ButtonX2, FontStyle.Italic), (Main.btn_souligné, Main.ButtonX3, FontStyle.Underline),
-                (Main.btn_barré, Main.ButtonX4, FontStyle.Strikeout)}
-            For Each j In jobs
+            For Each j In StyleJobs()
                 For Each button In New Button() {j.Item1, j.Item2}
                     ed.Select(4, 9) : Press(button)
                     Assert.All({4, 12}, Sub(i) Assert.Equal(j.Item3, FontAt(ed, i).Style))
@@ -145,6 +160,27 @@ Public Class EditingTests
                     Assert.Equal(ed.SelectionFont.Style.HasFlag(j.Item3), j.Item1.IsPressed)
                 Next
             Next
+        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Styles_OnAWordSelectedWithTheKeys_ToggleShowAndCombine_AMixedSelectionTakesASize()
+        OnUi(Sub()
+            Dim ed = Begin()
+            For Each j In StyleJobs()
+                For Each button In New Button() {j.Item1, j.Item2}
+                    SelectWithKeys(ed, 4, 3) : Press(button)
+                    Assert.Equal(j.Item3, FontAt(ed, 4).Style)
+                    Assert.True(j.Item1.IsPressed)
+                    Press(button)
+                    Assert.Equal(FontStyle.Regular, FontAt(ed, 4).Style)
+                    Assert.False(j.Item1.IsPressed)
+                Next
+            Next
+            SelectWithKeys(ed, 4, 3) : Press(Main.btn_gras) : Press(Main.ButtonX2)
+            Assert.Equal(FontStyle.Bold Or FontStyle.Italic, FontAt(ed, 4).Style)
+            SelectWithKeys(ed, 2, 4) : Main.ComboBox2.SelectedItem = 20   ' "e tw": two fonts
+            Assert.All({2, 5}, Sub(i) Assert.Equal(20.0F, FontAt(ed, i).Size))
         End Sub)
     End Sub
 

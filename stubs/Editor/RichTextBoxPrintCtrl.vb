@@ -1,6 +1,7 @@
 ' Stand-in for the RichTextBoxPrintCtrl control: the editor of each document tab, a RichTextBox that
 ' prints its text page by page, measured and drawn with the page's Graphics in the control's Font.
 Imports System.Drawing.Printing
+Imports System.Reflection
 
 Public Class RichTextBoxPrintCtrl
     Inherits RichTextBox
@@ -53,5 +54,27 @@ Public Class RichTextBoxPrintCtrl
         MyBase.SelectAll()
         If SelectionLength < TextLength Then [Select](0, TextLength)
     End Sub
+
+    ' Mono's SelectionFont goes by its private field selection_length, which only Select and
+    ' SelectionLength set (else -1): for a selection made with the mouse or the keys it gives the
+    ' font of the run before the selection. The font is read with the field set to the real length;
+    ' where the selection mixes fonts, that read is Nothing and Mono's present value is kept, since
+    ' the font and size pickers read its Size unchecked. Windows has no such field.
+    Private Shared ReadOnly MonoSelectionLength As FieldInfo = GetType(TextBoxBase).GetField("selection_length", BindingFlags.NonPublic Or BindingFlags.Instance)
+
+    Public Shadows Property SelectionFont As Font
+        Get
+            Dim kept = If(MonoSelectionLength Is Nothing, SelectionLength, CInt(MonoSelectionLength.GetValue(Me)))
+            If kept = SelectionLength Then Return MyBase.SelectionFont
+            Dim present = MyBase.SelectionFont
+            MonoSelectionLength.SetValue(Me, SelectionLength)
+            Dim real = MyBase.SelectionFont
+            MonoSelectionLength.SetValue(Me, kept)
+            Return If(real, present)
+        End Get
+        Set(value As Font)
+            MyBase.SelectionFont = value
+        End Set
+    End Property
 
 End Class
