@@ -1,6 +1,7 @@
 ' Stand-in for the RichTextBoxPrintCtrl control: the editor of each document tab, a RichTextBox that
 ' prints its text page by page, measured and drawn with the page's Graphics in the control's Font.
 Imports System.Drawing.Printing
+Imports System.Reflection
 
 Public Class RichTextBoxPrintCtrl
     Inherits RichTextBox
@@ -45,6 +46,56 @@ Public Class RichTextBoxPrintCtrl
             [Select](start, 1)
             MyBase.SelectedText = ""
             [Select](start + value.Length, 0)
+        End Set
+    End Property
+
+    ' Mono's RichTextBox puts the caret one line past the RTF that it pastes (its own copies end
+    ' with \par): past the empty last line of a text ending with a line break, Document.PositionCaret
+    ' throws NullReferenceException and leaves the document suspended. For a paste that ends at the
+    ' end of the last text line, a character added at the very end gives the caret a line to go to.
+    ' Overloads, not Shadows, keeps Paste(DataFormats.Format) for the callers that name a format.
+    Public Overloads Sub Paste()
+        Dim start = SelectionStart, ending = start + SelectionLength
+        If Type.GetType("Mono.Runtime") Is Nothing OrElse ending <> TextLength - 1 OrElse Not Text.EndsWith(vbLf) OrElse Not Clipboard.ContainsText(TextDataFormat.Rtf) Then
+            MyBase.Paste()
+            Return
+        End If
+        AppendText(" ")
+        Dim before = TextLength
+        [Select](start, ending - start)
+        MyBase.Paste()
+        Dim caret = ending + TextLength - before
+        [Select](TextLength - 1, 1)
+        MyBase.SelectedText = ""
+        [Select](caret, 0)
+    End Sub
+
+    ' Mono's SelectAll selects nothing when an RTF text ends with a line break, so that Copy puts
+    ' an RTF without text on the clipboard.
+    Public Shadows Sub SelectAll()
+        MyBase.SelectAll()
+        If SelectionLength < TextLength Then [Select](0, TextLength)
+    End Sub
+
+    ' Mono's SelectionFont goes by its private field selection_length, which only Select and
+    ' SelectionLength set (else -1): for a selection made with the mouse or the keys it gives the
+    ' font of the run before the selection. The font is read with the field set to the real length;
+    ' where the selection mixes fonts, that read is Nothing and Mono's present value is kept, since
+    ' the font and size pickers read its Size unchecked. Windows has no such field.
+    Private Shared ReadOnly MonoSelectionLength As FieldInfo = GetType(TextBoxBase).GetField("selection_length", BindingFlags.NonPublic Or BindingFlags.Instance)
+
+    Public Shadows Property SelectionFont As Font
+        Get
+            Dim kept = If(MonoSelectionLength Is Nothing, SelectionLength, CInt(MonoSelectionLength.GetValue(Me)))
+            If kept = SelectionLength Then Return MyBase.SelectionFont
+            Dim present = MyBase.SelectionFont
+            MonoSelectionLength.SetValue(Me, SelectionLength)
+            Dim real = MyBase.SelectionFont
+            MonoSelectionLength.SetValue(Me, kept)
+            Return If(real, present)
+        End Get
+        Set(value As Font)
+            MyBase.SelectionFont = value
         End Set
     End Property
 
