@@ -109,11 +109,7 @@ Partial Public Class Notepad
         Try
             For Each ctrl In Ribbon_Tab.SelectedTab.Controls
                 If TypeOf ctrl Is RichTextBoxPrintCtrl Then
-                    ' totaltab is read before any removal, so 2 below means one tab is left
-                    ' afterwards and newtab adds another. The page before is selected ahead of each
-                    ' removal: Mono cannot remove the selected last tab while its ControlRemoved
-                    ' handler renames nbonglets, and shows no page after removing the selected first
-                    ' tab, so the tab after it is selected once it is gone.
+                    ' totaltab is read before any removal (see RemoveSelectedTab).
                     Dim totaltab As Integer = Ribbon_Tab.TabCount
                     ' In Visual Basic an empty string equals Nothing, so an empty tab skips the
                     ' prompt and is removed at once.
@@ -130,13 +126,7 @@ Partial Public Class Notepad
                         ' Ignore discards the changes and OK saves them; any other result leaves
                         ' the tab open.
                         If frm_dialog.DialogResult = Windows.Forms.DialogResult.Ignore Then
-                            tmp = Ribbon_Tab.SelectedIndex
-                            Ribbon_Tab.SelectedIndex = tmp - 1
-                            Ribbon_Tab.TabPages.RemoveAt(tmp)
-                            If tmp = 1 And totaltab > 2 Then Ribbon_Tab.SelectedIndex = tmp
-                            If totaltab = 2 Then
-                                newtab()
-                            End If
+                            RemoveSelectedTab(totaltab)
 
                         ElseIf frm_dialog.DialogResult = Windows.Forms.DialogResult.OK Then
 
@@ -169,32 +159,37 @@ Partial Public Class Notepad
                                     Ribbon_Tab.SelectedTab.Text = IO.Path.GetFileNameWithoutExtension(path)
                                     ' The tab is removed only once the file is written: Cancel in the save
                                     ' dialog, or a failed write, keeps it open with its text.
-                                    tmp = Ribbon_Tab.SelectedIndex
-                                    Ribbon_Tab.SelectedIndex = tmp - 1
-                                    Ribbon_Tab.TabPages.RemoveAt(tmp)
-                                    If tmp = 1 And totaltab > 2 Then Ribbon_Tab.SelectedIndex = tmp
-                                    If totaltab = 2 Then
-                                        newtab()
-                                    End If
+                                    RemoveSelectedTab(totaltab)
                                 End If
                             Catch ex As Exception
                                 MsgBox(rm.GetString("strMsgboxError"), MsgBoxStyle.Critical)
                             End Try
                         End If
                     ElseIf ctrl.Text = Nothing Then
-                        tmp = Ribbon_Tab.SelectedIndex
-                        Ribbon_Tab.SelectedIndex = tmp - 1
-                        Ribbon_Tab.TabPages.RemoveAt(tmp)
-                        If tmp = 1 And totaltab > 2 Then Ribbon_Tab.SelectedIndex = tmp
-                        If totaltab = 2 Then
-                            newtab()
-                        End If
+                        RemoveSelectedTab(totaltab)
                     End If
 
                 End If
             Next
         Catch ex As Exception
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Removes the selected tab. totaltab is the page count read before, so 2 means one page is left
+    ''' afterwards and newtab adds another tab. The page before is selected ahead of the removal: Mono
+    ''' cannot remove the selected last tab while its ControlRemoved handler renames nbonglets, and
+    ''' shows no page after removing the selected first tab, so the tab after it is selected once it
+    ''' is gone.
+    ''' </summary>
+    Private Sub RemoveSelectedTab(ByVal totaltab As Integer)
+        tmp = Ribbon_Tab.SelectedIndex
+        Ribbon_Tab.SelectedIndex = tmp - 1
+        Ribbon_Tab.TabPages.RemoveAt(tmp)
+        If tmp = 1 And totaltab > 2 Then Ribbon_Tab.SelectedIndex = tmp
+        If totaltab = 2 Then
+            newtab()
+        End If
     End Sub
 
     Private Function OuvrirFichier(ByVal FName As String) As Boolean
