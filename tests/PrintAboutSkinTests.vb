@@ -1,5 +1,7 @@
 Imports System.Drawing.Printing
 Imports System.Reflection
+Imports System.Runtime.InteropServices
+Imports System.Text.RegularExpressions
 Imports Microsoft.Win32
 
 ''' <summary>Printing, print preview, page setup, the About box and the skins.</summary>
@@ -12,21 +14,33 @@ Public Class PrintAboutSkinTests
         OnUi(AddressOf Harness.Stop)
     End Sub
 
+    <DllImport("gdiplus.dll")>
+    Private Shared Function GdipGetPostScriptGraphicsContext(ByVal file As String, ByVal width As Integer, ByVal height As Integer, ByVal dpiX As Double, ByVal dpiY As Double, ByRef graphics As IntPtr) As Integer
+    End Function
+
+    <DllImport("gdiplus.dll")>
+    Private Shared Function GdipGetPostScriptSavePage(ByVal graphics As IntPtr) As Integer
+    End Function
+
     ''' <summary>
     ''' Raises PrintDocument1's events as PrintDocument.Print does, on pages of the given margins
-    ''' drawn on a bitmap (Mono's own print controllers need an installed printer). Returns the
-    ''' number of pages.
+    ''' drawn on a bitmap (Mono's own print controllers need an installed printer), or, given a file,
+    ''' on the PostScript Graphics that Mono prints through, made as Mono makes it for a printer
+    ''' (page in points, 300 dpi) and written to the file. Returns the number of pages.
     ''' </summary>
-    Private Shared Function PrintPages(ByVal margins As Rectangle) As Integer
+    Private Shared Function PrintPages(ByVal margins As Rectangle, Optional ByVal postScript As String = Nothing) As Integer
         Dim doc = Main.PrintDocument1
         Dim raise = Sub(name As String, e As EventArgs) CallProtected(doc, GetType(PrintDocument), name, e)
         Dim pages = 0
-        Using page As New Bitmap(850, 1100), g = Graphics.FromImage(page)
+        Dim printer As IntPtr
+        If postScript IsNot Nothing Then GdipGetPostScriptGraphicsContext(postScript, 850 * 72 \ 100, 1100 * 72 \ 100, 300, 300, printer)
+        Using page As New Bitmap(850, 1100), g = If(postScript Is Nothing, Graphics.FromImage(page), Graphics.FromHdc(printer))
             raise("OnBeginPrint", New PrintEventArgs())
             Dim e As PrintPageEventArgs
             Do
                 e = New PrintPageEventArgs(g, margins, New Rectangle(0, 0, 850, 1100), Nothing)
                 raise("OnPrintPage", e)
+                If postScript IsNot Nothing Then GdipGetPostScriptSavePage(printer)
                 pages += 1
                 Assert.True(pages < 100, "the pages never end")
             Loop While e.HasMorePages
@@ -68,6 +82,23 @@ Public Class PrintAboutSkinTests
                  Dim fullPages = PrintPages(New Rectangle(100, 100, 650, 900))
                  Assert.True(fullPages >= 2)
                  Assert.True(PrintPages(New Rectangle(100, 100, 650, 450)) > fullPages)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PrintPage_OnMonosPrinterGraphics_PrintsEveryLineOnce()
+        OnUi(Sub()
+                 Start()
+                 Dim lines = Enumerable.Range(1, 150).Select(Function(i) "line " & i).ToList()
+                 Editor().Text = String.Join(vbLf, lines)
+                 For Each margins In {New Rectangle(100, 100, 650, 900), New Rectangle(157, 157, 536, 786)}
+                     Dim ps = TempFile("print.ps", "")
+                     Assert.True(PrintPages(margins, ps) >= 2)
+                     ' Each line of text drawn is a TJ of its characters in the PostScript.
+                     Dim printed = IO.File.ReadAllLines(ps).Where(Function(l) l.EndsWith("]TJ")) _
+                         .Select(Function(l) String.Concat(Regex.Matches(l, "\(([^)]*)\)").Cast(Of Match)().Select(Function(m) m.Groups(1).Value)))
+                     Assert.Equal(lines, printed)
+                 Next
              End Sub)
     End Sub
 

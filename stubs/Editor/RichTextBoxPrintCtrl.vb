@@ -18,6 +18,13 @@ Public Class RichTextBoxPrintCtrl
         Dim part = all.Substring(charFrom, Math.Min(charTo - charFrom, MaxCharsPerPage))
         Dim area As RectangleF = e.MarginBounds
         Dim fitted, linesFilled As Integer
+        ' Mono's PostScript printer Graphics (its visible clip is empty) places and measures text in
+        ' points but clips the box as hundredths of an inch, losing the lines below: work in points,
+        ' scaled from 1/100 inch.
+        If e.Graphics.IsVisibleClipEmpty Then
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+        End If
         Using format As New StringFormat(StringFormatFlags.LineLimit), brush As New SolidBrush(ForeColor)
             e.Graphics.MeasureString(part, Font, area.Size, format, fitted, linesFilled)
             fitted = Math.Max(fitted, 1)
