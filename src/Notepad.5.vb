@@ -134,8 +134,13 @@ Partial Public Class Notepad
     End Sub
 
     Private Sub btn_aperçu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_aperçu.Click
+        ' Mono's preview prints through a controller that Mono's print dialog has wrapped, and leaves
+        ' its own controller on the document: preview with a plain one, then put the kept one back.
+        Dim kept = PrintDocument1.PrintController
+        PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController()
         PrintPreviewDialog1.Document = PrintDocument1
         PrintPreviewDialog1.ShowDialog()
+        PrintDocument1.PrintController = kept
     End Sub
 
     Private Sub btn_imprimer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_imprimer.Click

@@ -46,8 +46,13 @@ Partial Public Class Notepad
     End Sub
 
     Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem1.Click
+        ' Mono's preview prints through a controller that Mono's print dialog has wrapped, and leaves
+        ' its own controller on the document: preview with a plain one, then put the kept one back.
+        Dim kept = PrintDocument1.PrintController
+        PrintDocument1.PrintController = New StandardPrintController()
         PrintPreviewDialog1.Document = PrintDocument1
         PrintPreviewDialog1.ShowDialog()
+        PrintDocument1.PrintController = kept
     End Sub
 
     Private Sub ButtonItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem2.Click

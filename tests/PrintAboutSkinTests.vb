@@ -48,6 +48,16 @@ Public Class PrintAboutSkinTests
         Return pages
     End Function
 
+    ''' <summary>A print controller that counts the prints that start through it.</summary>
+    Private Class CountingController
+        Inherits PreviewPrintController
+        Public Started As Integer
+        Public Overrides Sub OnStartPrint(ByVal document As PrintDocument, ByVal e As PrintEventArgs)
+            Started += 1
+            MyBase.OnStartPrint(document, e)
+        End Sub
+    End Class
+
     <Fact>
     Public Sub Print_OkPrintsPrintDocument1_CancelPrintsNothing()
         OnUi(Sub()
@@ -98,6 +108,31 @@ Public Class PrintAboutSkinTests
                      Dim printed = IO.File.ReadAllLines(ps).Where(Function(l) l.EndsWith("]TJ")) _
                          .Select(Function(l) String.Concat(Regex.Matches(l, "\(([^)]*)\)").Cast(Of Match)().Select(Function(m) m.Groups(1).Value)))
                      Assert.Equal(lines, printed)
+                 Next
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PreviewThenPrint_InTurn_OnlyThePrintsGoThroughTheDocumentsController()
+        OnUi(Sub()
+                 Start()
+                 Main.Ribbon_Options.SelectedTab = Main.TabPage3
+                 For Each pair As (preview As Action, print As Action) In {(Sub() Main.btn_aperçu.PerformClick(), Sub() Main.btn_imprimer.PerformClick()),
+                                                                            (Sub() Main.ButtonX5.CreateDropDown().Items(0).PerformClick(), Sub() Main.ButtonX5.PerformClick())}
+                     ' Preview, print, preview, print: only the prints go through the document's own
+                     ' controller, which Mono's print dialog wraps when its OK button is pressed.
+                     Dim printer As New CountingController()
+                     Main.PrintDocument1.PrintController = printer
+                     For i = 1 To 2
+                         DismissAll(pair.preview)
+                         Assert.Equal(i - 1, printer.Started)
+                         Try
+                             Answer(pair.print, Sub(f) CType(f.AcceptButton, Button).PerformClick())
+                         Catch ex As InvalidPrinterException
+                             ' Without an installed printer, Mono's PrintDocument.Print stops here.
+                         End Try
+                         Assert.Equal(i, printer.Started)
+                     Next
                  Next
              End Sub)
     End Sub
