@@ -34,6 +34,9 @@ Public Class RichTextBoxPrintCtrl
         Return charFrom + fitted
     End Function
 
+    ' The members below help where Mono's RichTextBox acts unlike Windows', and only on Mono.
+    Private Shared ReadOnly OnMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
+
     ' Mono's RichTextBox gives text set through SelectedText the format of the character before the
     ' selection; on Windows it takes that of the first selected character. So on Mono the text takes
     ' the place of the rest of the selection, just after that character, which then goes.
@@ -44,7 +47,7 @@ Public Class RichTextBoxPrintCtrl
         Set(value As String)
             ' Mono miscounts a selection that holds a line break, so such a selection is left to it.
             Dim start = SelectionStart, selected = MyBase.SelectedText
-            If selected = "" OrElse selected.Contains(vbLf) OrElse Type.GetType("Mono.Runtime") Is Nothing Then
+            If selected = "" OrElse selected.Contains(vbLf) OrElse Not OnMono Then
                 MyBase.SelectedText = value
                 Return
             End If
@@ -63,7 +66,7 @@ Public Class RichTextBoxPrintCtrl
     ' Overloads, not Shadows, keeps Paste(DataFormats.Format) for the callers that name a format.
     Public Overloads Sub Paste()
         Dim start = SelectionStart, ending = start + SelectionLength
-        If Type.GetType("Mono.Runtime") Is Nothing OrElse ending <> TextLength - 1 OrElse Not Text.EndsWith(vbLf) OrElse Not Clipboard.ContainsText(TextDataFormat.Rtf) Then
+        If Not OnMono OrElse ending <> TextLength - 1 OrElse Not Text.EndsWith(vbLf) OrElse Not Clipboard.ContainsText(TextDataFormat.Rtf) Then
             MyBase.Paste()
             Return
         End If
