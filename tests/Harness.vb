@@ -112,9 +112,12 @@ Friend Module Harness
 
     ''' <summary>
     ''' Answers a file dialog as a user does who types the file's name and presses Open or Save.
+    ''' The dialog runs for a moment first: Mono's makes thumbnails of the folder's images on a
+    ''' thread that waits for the dialog's window, and closing it meanwhile deadlocks.
     ''' </summary>
     Public Function ChooseFile(ByVal dialog As FileDialog, ByVal file As String) As Action(Of Form)
         Return Sub(f)
+                   LetTimersTick()
                    Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
                    CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = file
                    CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button).PerformClick()
