@@ -259,13 +259,7 @@ MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' Every match in the text is replaced, so the formatting stays. chk_casse decides
                 ' the case, as for ButtonX9. Both the search and replacement texts are trimmed
                 ' first.
-                Dim compareCase As CompareMethod
-                If chk_casse.Checked Then
-                    compareCase = CompareMethod.Binary
-                Else
-                    compareCase = CompareMethod.Text
-                End If
-                ReplaceAll(ftb, Trim(txt_recherche.Text), Trim(txt_remplace.Text), compareCase)
+                ReplaceAll(ftb, Trim(txt_recherche.Text), Trim(txt_remplace.Text), chk_casse.Checked)
                 ftb.SelectionStart = start
                 ftb.SelectionLength = lenght
             End If
@@ -273,11 +267,12 @@ MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
     ''' <summary>
     ''' Replaces every match of findText in the editor's text, each found with InStr, selected and
-    ''' overwritten, so that the formatting and the RTF codes stay. An empty findText changes
-    ''' nothing.
+    ''' overwritten, so that the formatting and the RTF codes stay. matchCase picks Binary compare,
+    ''' else Text. An empty findText changes nothing.
     ''' </summary>
-    Friend Sub ReplaceAll(ByVal ftb As Object, ByVal findText As String, ByVal replaceText As String, ByVal compareCase As CompareMethod)
+    Friend Sub ReplaceAll(ByVal ftb As Object, ByVal findText As String, ByVal replaceText As String, ByVal matchCase As Boolean)
         If findText = "" Then Exit Sub
+        Dim compareCase As CompareMethod = If(matchCase, CompareMethod.Binary, CompareMethod.Text)
         Dim startIndex As Integer = InStr(1, ftb.Text, findText, compareCase)
         Do While startIndex <> 0
             ftb.Select((startIndex - 1), findText.Length)

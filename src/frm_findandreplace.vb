@@ -111,19 +111,13 @@ Public Class frm_findandreplace
         Dim Myobj As Object
         Dim iTextStart As Integer
         Dim iTextLen As Integer
-        Dim intcasse As Microsoft.VisualBasic.CompareMethod
-        If chk_casse.Checked Then
-            intcasse = CompareMethod.Binary
-        Else
-            intcasse = CompareMethod.Text
-        End If
         For Each Myobj In Notepad.Ribbon_Tab.SelectedTab.Controls
             If TypeOf Myobj Is RichTextBoxPrintCtrl Then
                 iTextStart = Myobj.SelectionStart
                 iTextLen = Myobj.SelectionLength
                 ' Every match in the editor's text is replaced, its formatting and the RTF codes
                 ' left alone.
-                Notepad.ReplaceAll(Myobj, Trim(Me.txt_recherche.Text), Trim(Me.txt_remplace.Text), intcasse)
+                Notepad.ReplaceAll(Myobj, Trim(Me.txt_recherche.Text), Trim(Me.txt_remplace.Text), chk_casse.Checked)
                 ' Replacing moves the selection, so the selection saved above is put back.
                 Myobj.SelectionStart = iTextStart
                 Myobj.SelectionLength = iTextLen
