@@ -24,9 +24,10 @@ Partial Public Class Notepad
                     Dim sr As StreamReader
                     Try
 
-                        Dim MyEncoder As New UTF7Encoding()
+                        Dim MyEncoder As New UTF8Encoding()
                         Dim PicketFence As Boolean = True
-                        ' The parser reads the whole file in one ReadToEnd, decoded as UTF-7.
+                        ' The parser reads the whole file in one ReadToEnd, decoded as UTF-8 unless a
+                        ' byte order mark says otherwise.
                         Using tfp As New FileIO.TextFieldParser(TextFileName, MyEncoder, PicketFence)
                             Dim currentRow As String
                             currentRow = tfp.ReadToEnd
@@ -201,7 +202,7 @@ Partial Public Class Notepad
                 Dim sr As StreamReader
                 Try
 
-                    Dim MyEncoder As New UTF7Encoding()
+                    Dim MyEncoder As New UTF8Encoding()
                     Dim PicketFence As Boolean = True
                     Using tfp As New FileIO.TextFieldParser(FName, MyEncoder, PicketFence)
                         Dim currentRow As String

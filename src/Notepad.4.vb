@@ -96,9 +96,9 @@ Partial Public Class Notepad
                     For Each ctrl In Ribbon_Tab.SelectedTab.Controls
                         If TypeOf ctrl Is RichTextBoxPrintCtrl Then
                             Dim file As New IO.StreamReader(filePath)
-                            Dim encoder As New System.Text.UTF7Encoding()
+                            Dim encoder As New System.Text.UTF8Encoding()
                             Dim detectEncoding As Boolean = True
-                            ' With detectEncoding set, a byte order mark overrides the UTF-7
+                            ' With detectEncoding set, a byte order mark overrides the UTF-8
                             ' default.
                             Using reader As New Microsoft.VisualBasic.FileIO.TextFieldParser(filePath, encoder, detectEncoding)
                                 Dim strContain As String
@@ -114,7 +114,7 @@ Partial Public Class Notepad
                     For Each ctrl In Ribbon_Tab.SelectedTab.Controls
                         If TypeOf ctrl Is RichTextBoxPrintCtrl Then
                             Dim file As New IO.StreamReader(filePath)
-                            Dim encoder As New System.Text.UTF7Encoding()
+                            Dim encoder As New System.Text.UTF8Encoding()
                             Dim detectEncoding As Boolean = True
                             Using reader As New Microsoft.VisualBasic.FileIO.TextFieldParser(filePath, encoder, detectEncoding)
                                 Dim strContain As String

@@ -34,11 +34,11 @@ Public Class StartTests
 
     <Fact>
     Public Sub Start_WithATextOrRtfFile_ShowsItInTheTab()
-        Dim txt = TempFile("letter.txt", "Dear reader," & vbLf & "two lines." & vbLf)
+        Dim txt = TempFile("letter.txt", "Dear reader, C++ a+b café," & vbLf & "two lines." & vbLf)
         Dim rtf = TempFile("bold.rtf", "{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0\fs20 \b Bold\b0  plain\par}")
         OnUi(Sub()
                  Start(txt)
-                 Assert.Equal("Dear reader," & vbLf & "two lines." & vbLf, Editor().Text)
+                 Assert.Equal("Dear reader, C++ a+b café," & vbLf & "two lines." & vbLf, Editor().Text)
                  Assert.Equal("letter", Main.Ribbon_Tab.SelectedTab.Text)
                  Harness.Stop()
 

@@ -68,7 +68,7 @@ Public Class TabsAndFilesTests
 
     <Fact>
     Public Sub Open_FromButtonAndShortcut_LoadsTextOrRtfIntoANewTabNamedAfterTheFile()
-        Dim txt = TempFile("notes.txt", "first" & vbLf & "second")
+        Dim txt = TempFile("notes.txt", "first a+b" & vbLf & "second café")
         Dim rtf = TempFile("styled.rtf", "{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0\fs20 \b Bold\b0  plain\par}")
         OnUi(Sub()
                  Dim f = Start()
@@ -76,7 +76,7 @@ Public Class TabsAndFilesTests
                  Assert.Equal(Str("strOpenFilter"), f.OpenFileDialog1.Filter)
                  Assert.Equal(2, DocumentTabs().Count)
                  Assert.Equal("notes", f.Ribbon_Tab.SelectedTab.Text)
-                 Assert.Equal("first" & vbLf & "second", Editor().Text)
+                 Assert.Equal("first a+b" & vbLf & "second café", Editor().Text)
 
                  Answer(Sub() PressKeys(Keys.Control Or Keys.O), ChooseFile(f.OpenFileDialog1, rtf))
                  Assert.Equal("styled", f.Ribbon_Tab.SelectedTab.Text)
@@ -330,18 +330,18 @@ Public Class TabsAndFilesTests
 
     <Fact>
     Public Sub Drop_TextOrRtfOnTheEditor_LoadsItIntoTheCurrentTab()
-        Dim txt = TempFile("dropped.html", "<p>hi</p>")
-        Dim rtf = TempFile("dropped.rtf", "{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0\fs20 \i Slanted\i0  plain\par}")
+        Dim txt = TempFile("dropped.html", "<p>C++ a+b café</p>")
+        Dim rtf = TempFile("dropped.rtf", "{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0\fs20 \i Slanted\i0  a+b\par}")
         OnUi(Sub()
                  Dim f = Start()
                  DropFiles(Editor(), txt)
                  Assert.Equal(1, DocumentTabs().Count)
                  Assert.Equal("dropped.html", f.Ribbon_Tab.SelectedTab.Text)
-                 Assert.Equal("<p>hi</p>", Editor().Text)
+                 Assert.Equal("<p>C++ a+b café</p>", Editor().Text)
 
                  DropFiles(Editor(), rtf)
                  Assert.Equal("dropped.rtf", f.Ribbon_Tab.SelectedTab.Text)
-                 Assert.Equal("Slanted plain", Editor().Text.TrimEnd())
+                 Assert.Equal("Slanted a+b", Editor().Text.TrimEnd())
                  Editor().Select(0, 7)
                  Assert.True(Editor().SelectionFont.Italic)
              End Sub)
