@@ -45,6 +45,8 @@ Partial Public Class Notepad
                                     ctrl.rtf = currentRow
                                     sr.Close()
                                     tfp.Close()
+                                Case Else
+                                    sr.Close()
                             End Select
                         End Using
                     Catch ex As Exception
@@ -72,7 +74,7 @@ Partial Public Class Notepad
                     If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
                         ' The plain text and the RTF are both read here; the extension decides
-                        ' which is written, and .htm files get the plain text unchanged.
+                        ' which is written: .rtf gets the RTF, any other the plain text unchanged.
                         Dim Text As String = ctrl.Text
                         Dim Rtf As String = ctrl.Rtf
                         Dim path As String = SaveFileDialog1.FileName
@@ -92,6 +94,11 @@ Partial Public Class Notepad
                             Case ".rtf"
                                 With sw
                                     .WriteLine(Rtf)
+                                    .Close()
+                                End With
+                            Case Else
+                                With sw
+                                    .WriteLine(Text)
                                     .Close()
                                 End With
                         End Select
@@ -154,6 +161,11 @@ Partial Public Class Notepad
                                         Case ".rtf"
                                             With sw
                                                 .WriteLine(Rtf)
+                                                .Close()
+                                            End With
+                                        Case Else
+                                            With sw
+                                                .WriteLine(Text)
                                                 .Close()
                                             End With
                                     End Select
@@ -219,6 +231,8 @@ Partial Public Class Notepad
                                 ctrl.rtf = currentRow
                                 sr.Close()
                                 tfp.Close()
+                            Case Else
+                                sr.Close()
                         End Select
                     End Using
                 Catch ex As Exception

@@ -109,6 +109,10 @@ Public Class TabsAndFilesTests
                  Editor().SelectionFont = New Font(Editor().Font, FontStyle.Bold)
                  Answer(Sub() PressKeys(Keys.Control Or Keys.S), ChooseFile(f.SaveFileDialog1, rtf))
                  Assert.Contains("\b saved\b0", IO.File.ReadAllText(rtf))
+
+                 ' Any other extension gets the plain text.
+                 Answer(Sub() f.btn_enregistrer.PerformClick(), ChooseFile(f.SaveFileDialog1, Path.Combine(folder, "out.md")))
+                 Assert.Equal("saved text" & Environment.NewLine, IO.File.ReadAllText(Path.Combine(folder, "out.md")))
              End Sub)
     End Sub
 
