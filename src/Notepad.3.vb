@@ -249,9 +249,16 @@ Partial Public Class Notepad
 #Region "Handles"
 
     Private Sub Notepad_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' CloseTab works only on the selected tab, so only that tab is offered for saving, and any
-        ' exception inside it is swallowed.
-        CloseTab()
+        ' CloseTab works only on the selected tab, so each document tab is selected and offered for
+        ' saving in turn; a tab that stays open (Cancel) cancels the close.
+        For Each Tab As TabPage In Ribbon_Tab.TabPages.Cast(Of TabPage)().Skip(1).ToList()
+            Ribbon_Tab.SelectedTab = Tab
+            CloseTab()
+            If Ribbon_Tab.TabPages.Contains(Tab) Then
+                e.Cancel = True
+                Exit For
+            End If
+        Next
     End Sub
 
     Private Sub Notepad_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

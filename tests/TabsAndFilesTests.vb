@@ -290,12 +290,17 @@ Public Class TabsAndFilesTests
     End Sub
 
     <Fact>
-    Public Sub CloseWindow_WithText_AsksAndSaves()
-        Dim file = Path.Combine(NewFolder(), "last.txt")
+    Public Sub CloseWindow_AsksForEachTabWithText_SavesAny_CancelKeepsTheWindow()
+        Dim file = Path.Combine(NewFolder(), "last.md")
         OnUi(Sub()
                  Dim f = Start()
                  Editor().Text = "unsaved"
-                 AnswerEach(Sub() f.Close(), Close(DialogResult.OK), ChooseFile(f.SaveFileDialog1, file))
+                 f.btn_nouveau.PerformClick()
+                 Editor().Text = "second"
+                 AnswerEach(Sub() f.Close(), Close(DialogResult.Cancel))
+                 Assert.True(f.Visible)
+                 Assert.Equal(2, DocumentTabs().Count)
+                 AnswerEach(Sub() f.Close(), Close(DialogResult.OK), ChooseFile(f.SaveFileDialog1, file), Close(DialogResult.Ignore))
                  Assert.Equal("unsaved" & Environment.NewLine, IO.File.ReadAllText(file))
                  Assert.False(f.Visible)
              End Sub)
