@@ -97,18 +97,6 @@ Partial Class Notepad
         AddHandler rtb.DragEnter, AddressOf lstTarget_DragEnter
         AddHandler rtb.DragDrop, AddressOf lstTarget_DragDrop
         AddHandler rtb.SelectionChanged, AddressOf TxtCtrlRtfSelectionChanged
-        AddHandler btn_gras.Click, AddressOf font_click
-        AddHandler btn_italique.Click, AddressOf font_click
-        AddHandler btn_souligné.Click, AddressOf font_click
-        AddHandler btn_barré.Click, AddressOf font_click
-        AddHandler ButtonX1.Click, AddressOf font_click
-        AddHandler ButtonX2.Click, AddressOf font_click
-        AddHandler ButtonX3.Click, AddressOf font_click
-        AddHandler ButtonX4.Click, AddressOf font_click
-        AddHandler btn_aligngauche.Click, AddressOf font_click
-        AddHandler btn_centre.Click, AddressOf font_click
-        AddHandler btn_aligndroite.Click, AddressOf font_click
-        AddHandler btn_puces.Click, AddressOf font_click
 
     End Sub
 

@@ -223,12 +223,12 @@ Partial Public Class Notepad
                     font = ctrl.SelectionFont
                     normal = font.Style
                     ' The direction of the toggle comes from the button's pressed state, not from
-                    ' the font, so font_click must have synced the buttons first. Adding a flag
-                    ' sets its bit, e.g. Italic (2) + Bold (1) = 3.
+                    ' the font, so font_click must have synced the buttons first. Or sets the
+                    ' flag's bit and And Not clears it, e.g. Italic (2) Or Bold (1) = 3.
                     If btn_gras.IsPressed = False Then
-                        normal += FontStyle.Bold
+                        normal = normal Or FontStyle.Bold
                     Else
-                        normal -= FontStyle.Bold
+                        normal = normal And Not FontStyle.Bold
                     End If
                     ' A new Font is built because Font properties are read-only. A mixed-font
                     ' selection throws here and is left unchanged.
@@ -254,9 +254,9 @@ Partial Public Class Notepad
                     ' Same toggle as bold: the button state must match the selection's current
                     ' style.
                     If btn_italique.IsPressed = False Then
-                        normal += FontStyle.Italic
+                        normal = normal Or FontStyle.Italic
                     Else
-                        normal -= FontStyle.Italic
+                        normal = normal And Not FontStyle.Italic
                     End If
                     ctrl.selectionfont = New Font(font.fontfamily, font.Size, normal)
                 Catch ex As Exception
@@ -277,9 +277,9 @@ Partial Public Class Notepad
                     normal = font.Style
                     ' Same toggle as bold, using the Underline flag.
                     If btn_souligné.IsPressed = False Then
-                        normal += FontStyle.Underline
+                        normal = normal Or FontStyle.Underline
                     Else
-                        normal -= FontStyle.Underline
+                        normal = normal And Not FontStyle.Underline
                     End If
                     ctrl.selectionfont = New Font(font.fontfamily, font.Size, normal)
                 Catch ex As Exception
@@ -301,9 +301,9 @@ Partial Public Class Notepad
                     normal = font.Style
                     ' Same toggle as bold, using the Strikeout flag.
                     If btn_barré.IsPressed = False Then
-                        normal += FontStyle.Strikeout
+                        normal = normal Or FontStyle.Strikeout
                     Else
-                        normal -= FontStyle.Strikeout
+                        normal = normal And Not FontStyle.Strikeout
                     End If
                     ctrl.selectionfont = New Font(font.fontfamily, font.Size, normal)
                 Catch ex As Exception

@@ -339,13 +339,13 @@ Partial Public Class Notepad
                     Dim nouveauStyle As FontStyle = fontActuel.Style
 
                     ' The pressed state of btn_gras, not fontActuel.Style, decides whether Bold is
-                    ' added or removed. + and - act as set and clear only while the two agree, so
-                    ' font_click, which newtab attaches after this handler, brings the states up
-                    ' to date after each click, as it does for the ribbon buttons.
+                    ' set or cleared; the other flags stay. font_click, which the constructor
+                    ' attaches after this handler, brings the states up to date after each click,
+                    ' as it does for the ribbon buttons.
                     If Me.btn_gras.IsPressed = False Then
-                        nouveauStyle = nouveauStyle + FontStyle.Bold
+                        nouveauStyle = nouveauStyle Or FontStyle.Bold
                     Else
-                        nouveauStyle = nouveauStyle - FontStyle.Bold
+                        nouveauStyle = nouveauStyle And Not FontStyle.Bold
                     End If
                     Elem.selectionfont = New Font(fontActuel.FontFamily, fontActuel.Size, nouveauStyle)
                 Catch ex As Exception
@@ -366,9 +366,9 @@ Partial Public Class Notepad
                     ' The same rule holds for Italic (2): the button state decides, and font_click
                     ' keeps it in step with the text.
                     If Me.btn_italique.IsPressed = False Then
-                        nouveauStyle = nouveauStyle + FontStyle.Italic
+                        nouveauStyle = nouveauStyle Or FontStyle.Italic
                     Else
-                        nouveauStyle = nouveauStyle - FontStyle.Italic
+                        nouveauStyle = nouveauStyle And Not FontStyle.Italic
                     End If
                     Elem.selectionfont = New Font(fontActuel.FontFamily, fontActuel.Size, nouveauStyle)
                 Catch ex As Exception
@@ -387,9 +387,9 @@ Partial Public Class Notepad
                     ' The same rule holds for Underline (4): the button state decides, and
                     ' font_click keeps it in step with the text.
                     If Me.btn_souligné.IsPressed = False Then
-                        nouveauStyle = nouveauStyle + FontStyle.Underline
+                        nouveauStyle = nouveauStyle Or FontStyle.Underline
                     Else
-                        nouveauStyle = nouveauStyle - FontStyle.Underline
+                        nouveauStyle = nouveauStyle And Not FontStyle.Underline
                     End If
                     Elem.selectionfont = New Font(fontActuel.FontFamily, fontActuel.Size, nouveauStyle)
                 Catch ex As Exception

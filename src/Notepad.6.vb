@@ -18,9 +18,9 @@ Partial Public Class Notepad
                     ' The button's pressed state decides whether strikeout is added or removed;
                     ' font_click brings it up to date from the selected text after each click.
                     If btn_barré.IsPressed = False Then
-                        _style += FontStyle.Strikeout
+                        _style = _style Or FontStyle.Strikeout
                     Else
-                        _style -= FontStyle.Strikeout
+                        _style = _style And Not FontStyle.Strikeout
                     End If
 
                     ' A Font's style cannot be changed in place, so a new Font is built from the

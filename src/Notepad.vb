@@ -15,6 +15,19 @@ Partial Public Class Notepad
             item.ShortcutKeys = Keys.None
             item.ShortcutKeys = shortcut
         Next
+        ' The buttons are the form's, so font_click is attached once, after their own handlers.
+        AddHandler btn_gras.Click, AddressOf font_click
+        AddHandler btn_italique.Click, AddressOf font_click
+        AddHandler btn_souligné.Click, AddressOf font_click
+        AddHandler btn_barré.Click, AddressOf font_click
+        AddHandler ButtonX1.Click, AddressOf font_click
+        AddHandler ButtonX2.Click, AddressOf font_click
+        AddHandler ButtonX3.Click, AddressOf font_click
+        AddHandler ButtonX4.Click, AddressOf font_click
+        AddHandler btn_aligngauche.Click, AddressOf font_click
+        AddHandler btn_centre.Click, AddressOf font_click
+        AddHandler btn_aligndroite.Click, AddressOf font_click
+        AddHandler btn_puces.Click, AddressOf font_click
     End Sub
 
     'Form remplace la méthode Dispose pour nettoyer la liste des composants.

@@ -158,6 +158,11 @@ Public Class EditingTests
                     ed.Select(2, 0) : Press(button)
                     Assert.Equal(Body, ed.Text)
                     Assert.Equal(ed.SelectionFont.Style.HasFlag(j.Item3), j.Item1.IsPressed)
+                    ed.Select(4, 3) : ed.SelectionFont = New Font(ed.Font, j.Item3)
+                    j.Item1.IsPressed = False   ' as another tab's plain text left it
+                    Press(button)   ' the style stays (bold on bold once gave italic)
+                    Assert.Equal(j.Item3, FontAt(ed, 4).Style)
+                    ed.SelectionFont = ed.Font
                 Next
             Next
         End Sub)
