@@ -8,18 +8,19 @@ Partial Public Class Notepad
 
     Private Sub ComboBox1_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedValueChanged
         For Each Elem In Me.Ribbon_Tab.SelectedTab.Controls
-            If TypeOf (Elem) Is RichTextBoxPrintCtrl Then
+            ' A selection mixing fonts has no SelectionFont, and is left as it is.
+            If TypeOf (Elem) Is RichTextBoxPrintCtrl AndAlso Elem.SelectionFont IsNot Nothing Then
                 ' Elem is an Object here, so SelectionFont and the other members below are bound
-                ' at run time; this needs Option Strict Off. CInt rounds the size to a whole
-                ' number, halves to even: 10.5 becomes 10, 11.5 becomes 12.
-                Elem.SelectionFont = New Font(CType(ComboBox1.SelectedItem, FontFamily), CInt(Elem.SelectionFont.Size), CType(Elem.SelectionFont.Style, FontStyle))
+                ' at run time; this needs Option Strict Off. CSng keeps the size as it is, 10.5
+                ' included.
+                Elem.SelectionFont = New Font(CType(ComboBox1.SelectedItem, FontFamily), CSng(Elem.SelectionFont.Size), CType(Elem.SelectionFont.Style, FontStyle))
             End If
         Next
     End Sub
 
     Private Sub ComboBox2_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedValueChanged
         For Each Elem In Me.Ribbon_Tab.SelectedTab.Controls
-            If TypeOf (Elem) Is RichTextBoxPrintCtrl Then
+            If TypeOf (Elem) Is RichTextBoxPrintCtrl AndAlso Elem.SelectionFont IsNot Nothing Then
                 ' Single.Parse reads the item text with the current culture, so a text that does
                 ' not parse as a number throws a FormatException.
                 Elem.SelectionFont = New Font(CType(Elem.SelectionFont.FontFamily, FontFamily), Single.Parse(ComboBox2.SelectedItem.ToString), CType(Elem.SelectionFont.Style, FontStyle))

@@ -122,8 +122,9 @@ Partial Public Class Notepad
 
     Private Sub ComboBoxEx1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEx1.SelectedIndexChanged
         For Each obj As Object In Ribbon_Tab.SelectedTab.Controls
-            If TypeOf obj Is RichTextBoxPrintCtrl Then
-                obj.SelectionFont = New Font(CType(ComboBoxEx1.SelectedItem, FontFamily), CInt(obj.SelectionFont.Size), CType(obj.SelectionFont.Style, FontStyle))
+            ' As in ComboBox1_SelectedValueChanged: a selection mixing fonts is left as it is.
+            If TypeOf obj Is RichTextBoxPrintCtrl AndAlso obj.SelectionFont IsNot Nothing Then
+                obj.SelectionFont = New Font(CType(ComboBoxEx1.SelectedItem, FontFamily), CSng(obj.SelectionFont.Size), CType(obj.SelectionFont.Style, FontStyle))
             End If
         Next
     End Sub
@@ -154,7 +155,7 @@ Partial Public Class Notepad
 
     Private Sub ComboBoxEx2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEx2.SelectedIndexChanged
         For Each obj As Object In Ribbon_Tab.SelectedTab.Controls
-            If TypeOf obj Is RichTextBoxPrintCtrl Then
+            If TypeOf obj Is RichTextBoxPrintCtrl AndAlso obj.SelectionFont IsNot Nothing Then
 
                 ' Single.Parse reads the item text with the current culture and keeps fractions,
                 ' so "10.5" stays 10.5. Text that does not parse throws here.

@@ -90,8 +90,8 @@ Public Class RichTextBoxPrintCtrl
     ' Mono's SelectionFont goes by its private field selection_length, which only Select and
     ' SelectionLength set (else -1): for a selection made with the mouse or the keys it gives the
     ' font of the run before the selection. The font is read with the field set to the real length;
-    ' where the selection mixes fonts, that read is Nothing and Mono's present value is kept, since
-    ' the font and size pickers read its Size unchecked. Windows has no such field.
+    ' where the selection mixes fonts, that read is Nothing and Mono's present value is kept, so the
+    ' font and size pickers still apply to such a selection. Windows has no such field.
     Private Shared ReadOnly MonoSelectionLength As FieldInfo = GetType(TextBoxBase).GetField("selection_length", BindingFlags.NonPublic Or BindingFlags.Instance)
 
     Public Shadows Property SelectionFont As Font
