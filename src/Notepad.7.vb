@@ -205,17 +205,17 @@ MessageBoxButtons.OK, MessageBoxIcon.Information)
             If TypeOf ftb Is RichTextBoxPrintCtrl Then
                 ' Replace the search text with the contents of the
                 ' replacement text box.
-                If ftb.SelectedText.Length <> 0 Then
-                    ' The selection is not compared with txt_recherche before it is overwritten,
-                    ' so this relies on an earlier find having left the match selected. With
-                    ' nothing selected, only the next match is searched for.
+                If ftb.SelectedText.Length <> 0 AndAlso String.Compare(ftb.SelectedText, txt_recherche.Text, Not chk_casse.Checked) = 0 Then
+                    ' Only a selection that matches txt_recherche, as an earlier find leaves it,
+                    ' is overwritten. With any other selection, or none, only the next match is
+                    ' searched for.
                     ftb.SelectedText = Me.txt_remplace.Text
                 End If
                 ' Track the start of the word to be replaced for the methods
-                ' of the ftb object. Add two as the insertion point
+                ' of the ftb object. Add one (InStr counts from 1), as the insertion point
                 ' becomes the first character after the replaced word.
                 Dim startIndex As Integer = ftb.SelectionStart
-                startIndex += 2
+                startIndex += 1
 
                 Dim rm As _
                   New ResourceManager("Notepad.NotepadStrings", _

@@ -77,12 +77,13 @@ Public Class frm_findandreplace
         Dim intcasse As Microsoft.VisualBasic.CompareMethod
         For Each Myobj In Notepad.Ribbon_Tab.SelectedTab.Controls
             If TypeOf Myobj Is RichTextBoxPrintCtrl Then
-                ' The selection is replaced only when it is non-empty. After that, the search
-                ' continues from the resulting selection start.
-                If Myobj.SelectedText.Length <> 0 Then
+                ' The selection is replaced only when it matches the search text, as a find leaves
+                ' it. After that, the search continues from the resulting selection start, which
+                ' follows the replaced text (+1 as InStr counts from 1).
+                If Myobj.SelectedText.Length <> 0 AndAlso String.Compare(Myobj.SelectedText, Me.txt_recherche.Text, Not chk_casse.Checked) = 0 Then
                     Myobj.SelectedText = Me.txt_remplace.Text
                 End If
-                intPos = Myobj.SelectionStart + 2
+                intPos = Myobj.SelectionStart + 1
                 Dim rm As Resources.ResourceManager = New Resources.ResourceManager("Notepad.NotepadStrings", GetType(frm_findandreplace).Assembly)
                 If chk_casse.Checked Then
                     intcasse = CompareMethod.Binary
