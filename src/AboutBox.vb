@@ -94,6 +94,9 @@ Public NotInheritable Class AboutBox
         '' Text
         gr.SmoothingMode = Drawing.Drawing2D.SmoothingMode.HighQuality
         gr.FillPath(solidBrush, myPath)
+        solidBrush.Dispose()
+        myPath.Dispose()
+        gr.Dispose()
 
 
         'Tell the parent to paint itself.
@@ -101,15 +104,17 @@ Public NotInheritable Class AboutBox
 
     End Sub
     ''' <summary>
-    ''' Stores the negated click point so that adding it to the cursor's screen position keeps the
-    ''' grabbed spot under the cursor. A click at (30, 20) with the cursor later at (500, 300) puts
-    ''' the form at (470, 280).
+    ''' Stores the negated click point, taken from the window's outer corner (past the border and
+    ''' title bar), so that adding it to the cursor's screen position keeps the grabbed spot under
+    ''' the cursor. A click at (30, 20) in a client area 8 and 30 pixels in from the outer corner,
+    ''' with the cursor later at (500, 300), puts the form at (462, 250).
     ''' </summary>
     Private Sub Form1_MouseDown( _
         ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) _
             Handles MyBase.MouseDown
         ' Save the offset from the form's upper left corner.
-        mouse_offset = New Point(-e.X, -e.Y)
+        Dim client As Point = PointToScreen(Point.Empty)
+        mouse_offset = New Point(Left - client.X - e.X, Top - client.Y - e.Y)
     End Sub
     ''' <summary>
     ''' Only a left-button drag moves the window.
