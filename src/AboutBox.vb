@@ -23,7 +23,7 @@ Public NotInheritable Class AboutBox
     Private mouse_offset As Object
 
     ' ======================================================
-    Private Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AboutBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim String_ApplicationTitle As String
         Dim resources As New System.Resources.ResourceManager("Notepad.NotepadStrings", GetType(Notepad).Assembly)
@@ -109,7 +109,7 @@ Public NotInheritable Class AboutBox
     ''' the cursor. A click at (30, 20) in a client area 8 and 30 pixels in from the outer corner,
     ''' with the cursor later at (500, 300), puts the form at (462, 250).
     ''' </summary>
-    Private Sub Form1_MouseDown( _
+    Private Sub AboutBox_MouseDown( _
         ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) _
             Handles MyBase.MouseDown
         ' Save the offset from the form's upper left corner.
@@ -119,7 +119,7 @@ Public NotInheritable Class AboutBox
     ''' <summary>
     ''' Only a left-button drag moves the window.
     ''' </summary>
-    Private Sub Form1_MouseMove( _
+    Private Sub AboutBox_MouseMove( _
      ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) _
         Handles MyBase.MouseMove
         ' If the left mouse button is down, move.

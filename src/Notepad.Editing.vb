@@ -68,7 +68,7 @@ Partial Public Class Notepad
         Next
     End Sub
 
-    Private Sub lstTarget_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub Editor_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
         ' Only file drops are accepted. Any other data shows the None effect, and DragDrop is not
         ' raised for it.
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
@@ -78,7 +78,7 @@ Partial Public Class Notepad
         End If
     End Sub
 
-    Private Sub lstTarget_DragDrop(ByVal sender As Object, _
+    Private Sub Editor_DragDrop(ByVal sender As Object, _
         ByVal e As System.Windows.Forms.DragEventArgs)
         Dim rm As New Resources.ResourceManager("Notepad.NotepadStrings", GetType(Notepad).Assembly)
         ' Load each dropped file into the selected tab according to its extension.

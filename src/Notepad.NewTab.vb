@@ -94,8 +94,8 @@ Partial Class Notepad
         End With
         ribbonTab.Controls.Add(lineNumbers)
         ' DragEnter and DragDrop are raised only because AllowDrop was set to True above.
-        AddHandler rtb.DragEnter, AddressOf lstTarget_DragEnter
-        AddHandler rtb.DragDrop, AddressOf lstTarget_DragDrop
+        AddHandler rtb.DragEnter, AddressOf Editor_DragEnter
+        AddHandler rtb.DragDrop, AddressOf Editor_DragDrop
         AddHandler rtb.SelectionChanged, AddressOf TxtCtrlRtfSelectionChanged
 
     End Sub

@@ -346,7 +346,7 @@ Partial Public Class Notepad
         End If
     End Sub
 
-    Private Sub tabremoved_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Ribbon_Tab.ControlRemoved
+    Private Sub Ribbon_Tab_ControlRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Ribbon_Tab.ControlRemoved
         Dim rm As New Resources.ResourceManager("Notepad.NotepadStrings", GetType(Notepad).Assembly)
 
         ' The removed page is already out of TabCount here, so, as in the added handler, the
@@ -364,7 +364,7 @@ Partial Public Class Notepad
         End If
     End Sub
 
-    Private Sub tabadded_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Ribbon_Tab.ControlAdded
+    Private Sub Ribbon_Tab_ControlAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Ribbon_Tab.ControlAdded
         Dim rm As New Resources.ResourceManager("Notepad.NotepadStrings", GetType(Notepad).Assembly)
 
         ' tp is the index of the last tab, so the tab just added becomes the selected one, which

@@ -198,7 +198,7 @@ Public Class TabsAndFilesTests
              End Sub)
     End Sub
 
-    ' Mono cannot remove the selected last tab while tabremoved_Click renames nbonglets.
+    ' Mono cannot remove the selected last tab while Ribbon_Tab_ControlRemoved renames nbonglets.
     <Fact>
     Public Sub CloseTab_TheSelectedRightmostTab_SelectsTheTabBeforeAndCounts()
         OnUi(Sub()
