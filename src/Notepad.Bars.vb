@@ -244,7 +244,7 @@ MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
     Private Sub ButtonX10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX10.Click
         Dim start As Integer
-        Dim lenght As Integer
+        Dim length As Integer
         For Each ftb As Object In Me.Ribbon_Tab.SelectedTab.Controls
             If TypeOf ftb Is RichTextBoxPrintCtrl Then
                 ftb.focus()
@@ -255,13 +255,13 @@ MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' Replace the search text with the contents of the
                 ' replacement text box.
                 start = ftb.SelectionStart
-                lenght = ftb.SelectionLength
+                length = ftb.SelectionLength
                 ' Every match in the text is replaced, so the formatting stays. chk_casse decides
                 ' the case, as for ButtonX9. Both the search and replacement texts are trimmed
                 ' first.
                 ReplaceAll(ftb, Trim(txt_recherche.Text), Trim(txt_remplace.Text), chk_casse.Checked)
                 ftb.SelectionStart = start
-                ftb.SelectionLength = lenght
+                ftb.SelectionLength = length
             End If
         Next
     End Sub

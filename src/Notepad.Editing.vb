@@ -215,24 +215,24 @@ Partial Public Class Notepad
 
     Private Sub btn_gras_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_gras.Click
         Dim font As System.Drawing.Font
-        Dim normal As System.Drawing.FontStyle
+        Dim newStyle As System.Drawing.FontStyle
 
         For Each ctrl In Ribbon_Tab.SelectedTab.Controls
             If TypeOf ctrl Is RichTextBoxPrintCtrl Then
                 Try
                     font = ctrl.SelectionFont
-                    normal = font.Style
+                    newStyle = font.Style
                     ' The direction of the toggle comes from the button's pressed state, not from
                     ' the font, so font_click must have synced the buttons first. Or sets the
                     ' flag's bit and And Not clears it, e.g. Italic (2) Or Bold (1) = 3.
                     If btn_gras.IsPressed = False Then
-                        normal = normal Or FontStyle.Bold
+                        newStyle = newStyle Or FontStyle.Bold
                     Else
-                        normal = normal And Not FontStyle.Bold
+                        newStyle = newStyle And Not FontStyle.Bold
                     End If
                     ' A new Font is built because Font properties are read-only. A mixed-font
                     ' selection throws here and is left unchanged.
-                    ctrl.selectionfont = New Font(font.fontfamily, font.Size, normal)
+                    ctrl.selectionfont = New Font(font.fontfamily, font.Size, newStyle)
                 Catch ex As Exception
 
                 End Try
@@ -243,22 +243,22 @@ Partial Public Class Notepad
 
     Private Sub btn_italique_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_italique.Click
         Dim font As System.Drawing.Font
-        Dim normal As FontStyle
+        Dim newStyle As FontStyle
 
 
         For Each ctrl In Ribbon_Tab.SelectedTab.Controls
             If TypeOf ctrl Is RichTextBoxPrintCtrl Then
                 Try
                     font = ctrl.SelectionFont
-                    normal = font.Style
+                    newStyle = font.Style
                     ' Same toggle as bold: the button state must match the selection's current
                     ' style.
                     If btn_italique.IsPressed = False Then
-                        normal = normal Or FontStyle.Italic
+                        newStyle = newStyle Or FontStyle.Italic
                     Else
-                        normal = normal And Not FontStyle.Italic
+                        newStyle = newStyle And Not FontStyle.Italic
                     End If
-                    ctrl.selectionfont = New Font(font.fontfamily, font.Size, normal)
+                    ctrl.selectionfont = New Font(font.fontfamily, font.Size, newStyle)
                 Catch ex As Exception
 
                 End Try
@@ -268,20 +268,20 @@ Partial Public Class Notepad
 
     Private Sub btn_souligné_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_souligné.Click
         Dim font As System.Drawing.Font
-        Dim normal As FontStyle
+        Dim newStyle As FontStyle
 
         For Each ctrl In Ribbon_Tab.SelectedTab.Controls
             If TypeOf ctrl Is RichTextBoxPrintCtrl Then
                 Try
                     font = ctrl.SelectionFont
-                    normal = font.Style
+                    newStyle = font.Style
                     ' Same toggle as bold, using the Underline flag.
                     If btn_souligné.IsPressed = False Then
-                        normal = normal Or FontStyle.Underline
+                        newStyle = newStyle Or FontStyle.Underline
                     Else
-                        normal = normal And Not FontStyle.Underline
+                        newStyle = newStyle And Not FontStyle.Underline
                     End If
-                    ctrl.selectionfont = New Font(font.fontfamily, font.Size, normal)
+                    ctrl.selectionfont = New Font(font.fontfamily, font.Size, newStyle)
                 Catch ex As Exception
 
                 End Try
@@ -292,20 +292,20 @@ Partial Public Class Notepad
 
     Private Sub btn_barré_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_barré.Click
         Dim font As System.Drawing.Font
-        Dim normal As System.Drawing.FontStyle
+        Dim newStyle As System.Drawing.FontStyle
 
         For Each ctrl In Ribbon_Tab.SelectedTab.Controls
             If TypeOf ctrl Is RichTextBoxPrintCtrl Then
                 Try
                     font = ctrl.SelectionFont
-                    normal = font.Style
+                    newStyle = font.Style
                     ' Same toggle as bold, using the Strikeout flag.
                     If btn_barré.IsPressed = False Then
-                        normal = normal Or FontStyle.Strikeout
+                        newStyle = newStyle Or FontStyle.Strikeout
                     Else
-                        normal = normal And Not FontStyle.Strikeout
+                        newStyle = newStyle And Not FontStyle.Strikeout
                     End If
-                    ctrl.selectionfont = New Font(font.fontfamily, font.Size, normal)
+                    ctrl.selectionfont = New Font(font.fontfamily, font.Size, newStyle)
                 Catch ex As Exception
 
                 End Try

@@ -29,8 +29,8 @@ Partial Public Class Notepad
                         ' The parser reads the whole file in one ReadToEnd, decoded as UTF-8 unless a
                         ' byte order mark says otherwise.
                         Using tfp As New FileIO.TextFieldParser(TextFileName, MyEncoder, PicketFence)
-                            Dim currentRow As String
-                            currentRow = tfp.ReadToEnd
+                            Dim fileText As String
+                            fileText = tfp.ReadToEnd
                             sr = New StreamReader(TextFileName)
                             Dim f1 As New IO.FileInfo(TextFileName)
                             Dim extension As String = f1.Extension
@@ -38,11 +38,11 @@ Partial Public Class Notepad
                             ' is still set from the file name afterwards.
                             Select Case extension
                                 Case ".txt", ".htm", ".html", ".xhtml"
-                                    ctrl.text = currentRow
+                                    ctrl.text = fileText
                                     sr.Close()
                                     tfp.Close()
                                 Case ".rtf"
-                                    ctrl.rtf = currentRow
+                                    ctrl.rtf = fileText
                                     sr.Close()
                                     tfp.Close()
                                 Case Else
@@ -196,10 +196,10 @@ Partial Public Class Notepad
     ''' is gone.
     ''' </summary>
     Private Sub RemoveSelectedTab(ByVal totaltab As Integer)
-        tmp = Ribbon_Tab.SelectedIndex
-        Ribbon_Tab.SelectedIndex = tmp - 1
-        Ribbon_Tab.TabPages.RemoveAt(tmp)
-        If tmp = 1 And totaltab > 2 Then Ribbon_Tab.SelectedIndex = tmp
+        removedTabIndex = Ribbon_Tab.SelectedIndex
+        Ribbon_Tab.SelectedIndex = removedTabIndex - 1
+        Ribbon_Tab.TabPages.RemoveAt(removedTabIndex)
+        If removedTabIndex = 1 And totaltab > 2 Then Ribbon_Tab.SelectedIndex = removedTabIndex
         If totaltab = 2 Then
             newtab()
         End If
@@ -217,18 +217,18 @@ Partial Public Class Notepad
                     Dim MyEncoder As New UTF8Encoding()
                     Dim PicketFence As Boolean = True
                     Using tfp As New FileIO.TextFieldParser(FName, MyEncoder, PicketFence)
-                        Dim currentRow As String
-                        currentRow = tfp.ReadToEnd
+                        Dim fileText As String
+                        fileText = tfp.ReadToEnd
                         sr = New StreamReader(FName)
                         Dim f1 As New IO.FileInfo(FName)
                         Dim extension As String = f1.Extension
                         Select Case extension
                             Case ".txt", ".htm", ".html", ".xhtml"
-                                ctrl.text = currentRow
+                                ctrl.text = fileText
                                 sr.Close()
                                 tfp.Close()
                             Case ".rtf"
-                                ctrl.rtf = currentRow
+                                ctrl.rtf = fileText
                                 sr.Close()
                                 tfp.Close()
                             Case Else
@@ -357,10 +357,10 @@ Partial Public Class Notepad
         ElseIf tp > 1 Then
             nbonglets.Text = tp & Space(1) & rm.GetString("strTabsOpened")
         End If
-        ' tmp holds the index of the tab CloseTab just removed, so the selection moves to the tab
-        ' before it, but only when that index was above 1.
-        If tmp > 1 Then
-            Ribbon_Tab.SelectTab(tmp - 1)
+        ' removedTabIndex holds the index of the tab CloseTab just removed, so the selection moves
+        ' to the tab before it, but only when that index was above 1.
+        If removedTabIndex > 1 Then
+            Ribbon_Tab.SelectTab(removedTabIndex - 1)
         End If
     End Sub
 

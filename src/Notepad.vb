@@ -165,8 +165,9 @@ Partial Public Class Notepad
     ''' </summary>
     Dim nbOnglet As Integer = 0
     ''' <summary>
-    ''' tmp and checkPrint have no initializer, so they also start at 0 on each new form.
+    ''' removedTabIndex and checkPrint have no initializer, so they also start at 0 on each new
+    ''' form.
     ''' </summary>
-    Dim tmp As Integer
+    Dim removedTabIndex As Integer
     Dim checkPrint As Integer
 End Class
