@@ -20,7 +20,7 @@ Public NotInheritable Class AboutBox
         Public cyTopHeight As Integer
         Public cyBottomHeight As Integer
     End Structure
-    Private mouse_offset As Object
+    Private mouse_offset As Point
 
     ' ======================================================
     Private Sub AboutBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -29,13 +29,9 @@ Public NotInheritable Class AboutBox
         Dim resources As New System.Resources.ResourceManager("Notepad.NotepadStrings", GetType(Notepad).Assembly)
 
         '' Background Indicates translucent area
-        Dim marg As Object = New MARGINS(-1, _
-                        0, _
-                        0, _
-                        0)
         ' A margin of -1 extends the glass frame over the whole client area, so the black fill in
         ' OnPaint shows as glass while composition is on.
-        AboutBox.DwmExtendFrameIntoClientArea(Handle, marg)
+        AboutBox.DwmExtendFrameIntoClientArea(Handle, New MARGINS(-1, 0, 0, 0))
         Invalidate()
 
         '' Change window title

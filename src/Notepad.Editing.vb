@@ -96,14 +96,10 @@ Partial Public Class Notepad
                     For Each ctrl In Ribbon_Tab.SelectedTab.Controls
                         If TypeOf ctrl Is RichTextBoxPrintCtrl Then
                             Dim file As New IO.StreamReader(filePath)
-                            Dim encoder As New System.Text.UTF8Encoding()
-                            Dim detectEncoding As Boolean = True
                             ' With detectEncoding set, a byte order mark overrides the UTF-8
                             ' default.
-                            Using reader As New Microsoft.VisualBasic.FileIO.TextFieldParser(filePath, encoder, detectEncoding)
-                                Dim strContain As String
-                                strContain = reader.ReadToEnd()
-                                ctrl.Text = strContain
+                            Using reader As New Microsoft.VisualBasic.FileIO.TextFieldParser(filePath, New System.Text.UTF8Encoding(), detectEncoding:=True)
+                                ctrl.Text = reader.ReadToEnd()
                                 file.Close()
                                 reader.Close()
                             End Using
@@ -114,22 +110,17 @@ Partial Public Class Notepad
                     For Each ctrl In Ribbon_Tab.SelectedTab.Controls
                         If TypeOf ctrl Is RichTextBoxPrintCtrl Then
                             Dim file As New IO.StreamReader(filePath)
-                            Dim encoder As New System.Text.UTF8Encoding()
-                            Dim detectEncoding As Boolean = True
-                            Using reader As New Microsoft.VisualBasic.FileIO.TextFieldParser(filePath, encoder, detectEncoding)
-                                Dim strContain As String
-                                strContain = reader.ReadToEnd()
+                            Using reader As New Microsoft.VisualBasic.FileIO.TextFieldParser(filePath, New System.Text.UTF8Encoding(), detectEncoding:=True)
                                 ' The file's contents are parsed as RTF markup rather than shown
                                 ' as plain text.
-                                ctrl.rtf = strContain
+                                ctrl.rtf = reader.ReadToEnd()
                                 file.Close()
                                 reader.Close()
                             End Using
                         End If
                     Next
                 Case ".jpg", ".JPG", ".jpeg", ".JPEG", ".png", ".tiff", ".tga", ".gif", ".jhf", ".bmp", ".tif"
-                    Dim strpath As String = filePath
-                    Dim img As Image = Image.FromFile(strpath)
+                    Dim img As Image = Image.FromFile(filePath)
                     ' The image goes through the clipboard, replacing whatever it held, so it can
                     ' be pasted as a Bitmap.
                     Clipboard.SetDataObject(img)

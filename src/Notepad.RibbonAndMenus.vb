@@ -164,11 +164,9 @@ Partial Public Class Notepad
         Ribbon_Options.Invalidate()
         Ribbon_Tab.Invalidate()
 
-        Dim key As Microsoft.Win32.RegistryKey
         ' CreateSubKey opens the key if it exists and creates it otherwise. Skin is stored as a
         ' string: "0" blue, "1" gray, "2" default.
-        key = Registry.CurrentUser.CreateSubKey("Software\Notepad .NET")
-        With key
+        With Registry.CurrentUser.CreateSubKey("Software\Notepad .NET")
             .SetValue("Skin", "0")
             .Close()
         End With
@@ -179,9 +177,7 @@ Partial Public Class Notepad
         Ribbon_Options.Invalidate()
         Ribbon_Tab.Invalidate()
 
-        Dim key As Microsoft.Win32.RegistryKey
-        key = Registry.CurrentUser.CreateSubKey("Software\Notepad .NET")
-        With key
+        With Registry.CurrentUser.CreateSubKey("Software\Notepad .NET")
             .SetValue("Skin", "1")
             .Close()
         End With
@@ -194,9 +190,7 @@ Partial Public Class Notepad
         Ribbon_Options.Invalidate()
         Ribbon_Tab.Invalidate()
 
-        Dim key As Microsoft.Win32.RegistryKey
-        key = Registry.CurrentUser.CreateSubKey("Software\Notepad .NET")
-        With key
+        With Registry.CurrentUser.CreateSubKey("Software\Notepad .NET")
             .SetValue("Skin", "2")
             .Close()
         End With

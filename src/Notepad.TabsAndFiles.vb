@@ -24,19 +24,15 @@ Partial Public Class Notepad
                     Dim sr As StreamReader
                     Try
 
-                        Dim MyEncoder As New UTF8Encoding()
-                        Dim PicketFence As Boolean = True
                         ' The parser reads the whole file in one ReadToEnd, decoded as UTF-8 unless a
                         ' byte order mark says otherwise.
-                        Using tfp As New FileIO.TextFieldParser(TextFileName, MyEncoder, PicketFence)
+                        Using tfp As New FileIO.TextFieldParser(TextFileName, New UTF8Encoding(), detectEncoding:=True)
                             Dim fileText As String
                             fileText = tfp.ReadToEnd
                             sr = New StreamReader(TextFileName)
-                            Dim f1 As New IO.FileInfo(TextFileName)
-                            Dim extension As String = f1.Extension
                             ' Any other extension leaves the control unchanged, but the tab title
                             ' is still set from the file name afterwards.
-                            Select Case extension
+                            Select Case IO.Path.GetExtension(TextFileName)
                                 Case ".txt", ".htm", ".html", ".xhtml"
                                     ctrl.text = fileText
                                     sr.Close()
@@ -73,32 +69,28 @@ Partial Public Class Notepad
                     SaveFileDialog1.FileName = Ribbon_Tab.SelectedTab.Text
                     If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-                        ' The plain text and the RTF are both read here; the extension decides
-                        ' which is written: .rtf gets the RTF, any other the plain text unchanged.
-                        Dim Text As String = ctrl.Text
-                        Dim Rtf As String = ctrl.Rtf
                         Dim path As String = SaveFileDialog1.FileName
 
                         ' Creating the writer creates or truncates the file before the extension
                         ' is checked.
                         Dim sw As StreamWriter = New StreamWriter(path)
-                        Dim f1 As New IO.FileInfo(path)
-                        Dim extension As String = f1.Extension
-                        Select Case extension
+                        ' The extension decides what is written: .rtf gets the RTF, any other the
+                        ' plain text unchanged.
+                        Select Case IO.Path.GetExtension(path)
                             Case ".txt", ".htm", ".html", ".xhtml"
                                 With sw
                                     ' WriteLine adds a line break after the content.
-                                    .WriteLine(Text)
+                                    .WriteLine(ctrl.Text)
                                     .Close()
                                 End With
                             Case ".rtf"
                                 With sw
-                                    .WriteLine(Rtf)
+                                    .WriteLine(ctrl.Rtf)
                                     .Close()
                                 End With
                             Case Else
                                 With sw
-                                    .WriteLine(Text)
+                                    .WriteLine(ctrl.Text)
                                     .Close()
                                 End With
                         End Select
@@ -145,27 +137,23 @@ Partial Public Class Notepad
                                 SaveFileDialog1.FileName = Ribbon_Tab.SelectedTab.Text
                                 If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-                                    Dim Text As String = ctrl.Text
-                                    Dim Rtf As String = ctrl.Rtf
                                     Dim path As String = SaveFileDialog1.FileName
 
                                     Dim sw As StreamWriter = New StreamWriter(path)
-                                    Dim f1 As New IO.FileInfo(path)
-                                    Dim extension As String = f1.Extension
-                                    Select Case extension
+                                    Select Case IO.Path.GetExtension(path)
                                         Case ".txt", ".htm", ".html", ".xhtml"
                                             With sw
-                                                .WriteLine(Text)
+                                                .WriteLine(ctrl.Text)
                                                 .Close()
                                             End With
                                         Case ".rtf"
                                             With sw
-                                                .WriteLine(Rtf)
+                                                .WriteLine(ctrl.Rtf)
                                                 .Close()
                                             End With
                                         Case Else
                                             With sw
-                                                .WriteLine(Text)
+                                                .WriteLine(ctrl.Text)
                                                 .Close()
                                             End With
                                     End Select
@@ -214,15 +202,11 @@ Partial Public Class Notepad
                 Dim sr As StreamReader
                 Try
 
-                    Dim MyEncoder As New UTF8Encoding()
-                    Dim PicketFence As Boolean = True
-                    Using tfp As New FileIO.TextFieldParser(FName, MyEncoder, PicketFence)
+                    Using tfp As New FileIO.TextFieldParser(FName, New UTF8Encoding(), detectEncoding:=True)
                         Dim fileText As String
                         fileText = tfp.ReadToEnd
                         sr = New StreamReader(FName)
-                        Dim f1 As New IO.FileInfo(FName)
-                        Dim extension As String = f1.Extension
-                        Select Case extension
+                        Select Case IO.Path.GetExtension(FName)
                             Case ".txt", ".htm", ".html", ".xhtml"
                                 ctrl.text = fileText
                                 sr.Close()
@@ -268,7 +252,6 @@ Partial Public Class Notepad
         newtab()
         For Each ctrl In Ribbon_Tab.SelectedTab.Controls
             If TypeOf ctrl Is RichTextBoxPrintCtrl Then
-                Dim result As Integer
                 ' The pickers are filled once for each RichTextBoxPrintCtrl in the tab; one such
                 ' control fills them once.
                 For Each fnt As FontFamily In FontFamily.Families
@@ -277,23 +260,17 @@ Partial Public Class Notepad
                     ComboBoxEx1.DisplayMember = "Name"
                     ComboBoxEx1.Items.Add(fnt)
                 Next
-                Dim currentfont As Integer = 6
-                ' The loop overwrites the starting value and yields 6, 8, up to 72, which is 34
-                ' entries.
-                For currentfont = 6 To 72 Step 2
+                ' The loop yields 6, 8, up to 72, which is 34 entries.
+                For currentfont As Integer = 6 To 72 Step 2
                     ComboBox2.Items.Add(currentfont)
                     ComboBoxEx2.Items.Add(currentfont)
                 Next
-                result = (Me.ComboBox1.FindStringExact(ctrl.SelectionFont.Name))
-                ComboBox1.SelectedIndex = result
-                result = ComboBoxEx1.FindStringExact(ctrl.SelectionFont.Name)
-                ComboBoxEx1.SelectedIndex = result
+                ComboBox1.SelectedIndex = ComboBox1.FindStringExact(ctrl.SelectionFont.Name)
+                ComboBoxEx1.SelectedIndex = ComboBoxEx1.FindStringExact(ctrl.SelectionFont.Name)
                 ' The font size is matched as text, so sizes of 9 or 8.25 are not found; the -1
                 ' result leaves no item selected.
-                Dim resultsize As Integer = ComboBox2.FindStringExact(ctrl.SelectionFont.Size)
-                ComboBox2.SelectedIndex = resultsize
-                resultsize = ComboBoxEx2.FindStringExact(ctrl.SelectionFont.Size)
-                ComboBoxEx2.SelectedIndex = resultsize
+                ComboBox2.SelectedIndex = ComboBox2.FindStringExact(ctrl.SelectionFont.Size)
+                ComboBoxEx2.SelectedIndex = ComboBoxEx2.FindStringExact(ctrl.SelectionFont.Size)
             End If
         Next
         'Skin
