@@ -38,7 +38,7 @@ Partial Public Class Notepad
                 startIndex = InStr(1, ftb.Text, txt_Find.Text, compareCase)
                 ' If match is not found, InStr returns zero.
                 If startIndex = 0 Then
-                    MessageBox.Show(rm.GetString("str") & txt_Find.Text.ToString & _
+                    MessageBox.Show(rm.GetString("str") & txt_Find.Text & _
                          rm.GetString("strNotFound"), rm.GetString("strNoMatches"), _
                          MessageBoxButtons.OK, MessageBoxIcon.Information)
                     ' Exit Sub stops at the first editor without a match, so any later editors on
@@ -80,7 +80,7 @@ Partial Public Class Notepad
                 startIndex = InStr(startIndex, ftb.Text, txt_Find.Text, compareCase)
                 ' If match is not found, InStr returns zero.
                 If startIndex = 0 Then
-                    MessageBox.Show(rm.GetString("str") & txt_Find.Text.ToString & _
+                    MessageBox.Show(rm.GetString("str") & txt_Find.Text & _
 rm.GetString("strNotFound"), rm.GetString("strNoMatches"), _
 MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
@@ -146,7 +146,7 @@ MessageBoxButtons.OK, MessageBoxIcon.Information)
                 startIndex = InStr(startIndex, ftb.Text, txt_recherche.Text, compareCase)
                 ' If match is not found, InStr returns zero.
                 If startIndex = 0 Then
-                    MessageBox.Show(rm.GetString("str") & txt_recherche.Text.ToString & _
+                    MessageBox.Show(rm.GetString("str") & txt_recherche.Text & _
 rm.GetString("strNotFound"), rm.GetString("strNoMatches"), _
 MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
@@ -183,7 +183,7 @@ MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Dim startIndex = InStr(1, ftb.Text, txt_recherche.Text, compareCase)
                 ' If match is not found, InStr returns zero.
                 If startIndex = 0 Then
-                    MessageBox.Show(rm.GetString("str") & txt_recherche.Text.ToString & _
+                    MessageBox.Show(rm.GetString("str") & txt_recherche.Text & _
 rm.GetString("strNotFound"), rm.GetString("strNoMatches"), _
 MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
@@ -229,7 +229,7 @@ MessageBoxButtons.OK, MessageBoxIcon.Information)
                 startIndex = InStr(startIndex, ftb.Text, txt_recherche.Text, compareCase)
                 ' If match is not found, InStr returns zero.
                 If startIndex = 0 Then
-                    MessageBox.Show(rm.GetString("str") & txt_recherche.Text.ToString & _
+                    MessageBox.Show(rm.GetString("str") & txt_recherche.Text & _
                          rm.GetString("strNotFound"), rm.GetString("strNoMatches"), _
                          MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub

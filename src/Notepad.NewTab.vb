@@ -72,9 +72,9 @@ Partial Class Notepad
             .LineNrs_AsHexadecimal = False
             .LineNrs_ClippedByItemRectangle = True
             .LineNrs_LeadingZeroes = True
-            .LineNrs_Offset = New Size(0, 0)
-            .Location = New Point(0, 0)
-            .Margin = New Padding(0)
+            .LineNrs_Offset = Size.Empty
+            .Location = Point.Empty
+            .Margin = Padding.Empty
             .MarginLines_Color = Color.SlateGray
             .MarginLines_Side = LineNumbers_For_RichTextBox.LineNumberDockSide.Right
             .MarginLines_Style = DashStyle.Dot

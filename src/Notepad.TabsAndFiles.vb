@@ -116,8 +116,7 @@ Partial Public Class Notepad
                     If Not ctrl.Text = Nothing Then
                         With frm_dialog
 
-                            ' Chr(34) puts double quotes around the tab title in the prompt.
-                            .lbl_task.Text = Chr(34) & Ribbon_Tab.SelectedTab.Text & Chr(34) & Space(1) & rm.GetString("strNonSavedModif") & _
+                            .lbl_task.Text = ControlChars.Quote & Ribbon_Tab.SelectedTab.Text & ControlChars.Quote & Space(1) & rm.GetString("strNonSavedModif") & _
                                                  vbCrLf & rm.GetString("strWhatDo")
 
                             .ShowDialog()

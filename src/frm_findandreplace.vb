@@ -25,7 +25,7 @@ Public Class frm_findandreplace
                 ' start position for it.
                 intPos = InStr(1, Myobj.Text, Me.txt_recherche.Text, intcasse)
                 If intPos = 0 Then
-                    MessageBox.Show(rm.GetString("str") + Me.txt_recherche.Text.ToString + rm.GetString("strNotFound"), rm.GetString("strNoMatches"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(rm.GetString("str") + Me.txt_recherche.Text + rm.GetString("strNotFound"), rm.GetString("strNoMatches"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     ' Exit Sub leaves the loop as well, so the message appears only once.
                     Exit Sub
                 End If
@@ -61,7 +61,7 @@ Public Class frm_findandreplace
 
                 intPos = InStr(intPos, Myobj.Text, Me.txt_recherche.Text, intcasse)
                 If intPos = 0 Then
-                    MessageBox.Show(rm.GetString("str") + Me.txt_recherche.Text.ToString + rm.GetString("strNotFound"), rm.GetString("strNoMatches"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(rm.GetString("str") + Me.txt_recherche.Text + rm.GetString("strNotFound"), rm.GetString("strNoMatches"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
                 Myobj.Select(intPos - 1, Me.txt_recherche.Text.Length)
@@ -93,7 +93,7 @@ Public Class frm_findandreplace
 
                 intPos = InStr(intPos, Myobj.Text, Me.txt_recherche.Text, intcasse)
                 If intPos = 0 Then
-                    MessageBox.Show(rm.GetString("str") + Me.txt_recherche.Text.ToString + rm.GetString("strNotFound"), rm.GetString("strNoMatches"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(rm.GetString("str") + Me.txt_recherche.Text + rm.GetString("strNotFound"), rm.GetString("strNoMatches"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
                 Myobj.Select(intPos - 1, Me.txt_recherche.Text.Length)
@@ -145,7 +145,7 @@ Public Class frm_findandreplace
                 intPos = InStr(1, Myobj.Text, Me.txt_Find.Text, intcasse)
 
                 If intPos = 0 Then
-                    MessageBox.Show(rm.GetString("str") + Me.txt_Find.Text.ToString + rm.GetString("strNotFound"), rm.GetString("strNoMatches"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(rm.GetString("str") + Me.txt_Find.Text + rm.GetString("strNotFound"), rm.GetString("strNoMatches"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
                 Myobj.Select(intPos - 1, Me.txt_Find.Text.Length)
@@ -171,7 +171,7 @@ Public Class frm_findandreplace
                 intPos = InStr(intPos, Myobj.Text, Me.txt_Find.Text, intcasse)
 
                 If intPos = 0 Then
-                    MessageBox.Show(rm.GetString("str") + Me.txt_Find.Text.ToString + rm.GetString("strNotFound"), rm.GetString("strNoMatches"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(rm.GetString("str") + Me.txt_Find.Text + rm.GetString("strNotFound"), rm.GetString("strNoMatches"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
                 Myobj.Select(intPos - 1, Me.txt_Find.Text.Length)
